@@ -97,17 +97,6 @@ Public Class C_SeznamAddressGroup
         RemoveAt(List.IndexOf(oTemp))
         RaiseEvent RecordsCountChanged()
     End Sub
-    Public Function IsUnique(ByRef tmpTested As C_PageLabels) As Boolean
-        Dim onePage As C_PageLabels
-        For Each onePage In List
-            'prvek = prvek? skip
-            If onePage Is tmpTested Then Continue For
-            'jiny prvek ma id shodne
-            If onePage.Page_ID = tmpTested.Page_ID Then Return False
-        Next
-        Return True
-    End Function
-
     ''' <summary>
     ''' Returns the first group whose trimmed ID matches, or Nothing when none does.
     ''' </summary>
@@ -124,34 +113,6 @@ Public Class C_SeznamAddressGroup
             Return oPage
         End Get
     End Property
-    ReadOnly Property ItemName(ByVal index As String) As C_PageLabels
-        Get
-            Dim onePage As C_PageLabels
-            Dim oPage As C_PageLabels = Nothing
-            For Each onePage In List
-                If onePage.Page_ID = index Then
-                    oPage = onePage
-                    Exit For
-                End If
-            Next
-            Return oPage
-        End Get
-    End Property
-
-    ''' <summary>
-    ''' Only dirty items are written, and the result is True whatever each item's Update returns.
-    ''' </summary>
-    Public Function Update() As Boolean
-        Dim onePage As C_PageLabels
-        For Each onePage In InnerList
-            If onePage.Dirty = True Then
-                onePage.Update()
-            End If
-        Next
-        Return True
-    End Function
-
-
     'Implementace IBindingList rozhrani
     Public Event ListChanged As System.ComponentModel.ListChangedEventHandler Implements System.ComponentModel.IBindingList.ListChanged
 

@@ -316,7 +316,7 @@ Public Class DBAddressGroup
 	End Function
 
 
-	Public Function Insert(ByVal GroupName As String) As Long
+	Public Function Insert(ByVal GroupName As String) As String
 
 
         Dim cmd As FbCommand = New FbCommand()
@@ -351,9 +351,8 @@ Public Class DBAddressGroup
 
 		End Try
 
-		' The unpadded number is returned, for example 7 rather than "0007". Callers need to pad
-		' it the same way before using it to look up the group.
-		Return Platba_ID
+		' The stored padded text is returned, for example "0007".
+		Return Platba_ID.ToString.PadLeft(4, "0"c)
 
 
 	End Function

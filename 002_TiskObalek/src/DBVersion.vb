@@ -28,6 +28,7 @@ Public Class DBVersion
         Dim dbVersion As String
         Dim Rows() As DataRow
         Dim oBatch As FbBatchExecution
+        Dim oScript As New System.Text.StringBuilder
 
         dbVersion = ""
         oBatch = New FbBatchExecution(oFbConnection)
@@ -441,27 +442,28 @@ Public Class DBVersion
                 ' Only the exact culture name cs-CZ gets Czech group names. Every other culture
                 ' gets English ones.
                 If Thread.CurrentThread.CurrentCulture.Name = "cs-CZ" Then
-                    oBatch.SqlStatements.Add("INSERT INTO ""AddressGroup"" (GROUP_ID, ""GroupName"") VALUES ('0001', 'Úřady');")
-                    oBatch.SqlStatements.Add("INSERT INTO ""AddressGroup"" (GROUP_ID, ""GroupName"") VALUES ('0002', 'Přátelé');")
-                    oBatch.SqlStatements.Add("INSERT INTO ""AddressGroup"" (GROUP_ID, ""GroupName"") VALUES ('0003', 'Zákazníci');")
+                    oScript.Append("INSERT INTO ""AddressGroup"" (GROUP_ID, ""GroupName"") VALUES ('0001', 'Úřady');")
+                    oScript.Append("INSERT INTO ""AddressGroup"" (GROUP_ID, ""GroupName"") VALUES ('0002', 'Přátelé');")
+                    oScript.Append("INSERT INTO ""AddressGroup"" (GROUP_ID, ""GroupName"") VALUES ('0003', 'Zákazníci');")
                 Else
-                    oBatch.SqlStatements.Add("INSERT INTO ""AddressGroup"" (GROUP_ID, ""GroupName"") VALUES ('0001', 'Office');")
-                    oBatch.SqlStatements.Add("INSERT INTO ""AddressGroup"" (GROUP_ID, ""GroupName"") VALUES ('0002', 'Friends');")
-                    oBatch.SqlStatements.Add("INSERT INTO ""AddressGroup"" (GROUP_ID, ""GroupName"") VALUES ('0003', 'Customers');")
+                    oScript.Append("INSERT INTO ""AddressGroup"" (GROUP_ID, ""GroupName"") VALUES ('0001', 'Office');")
+                    oScript.Append("INSERT INTO ""AddressGroup"" (GROUP_ID, ""GroupName"") VALUES ('0002', 'Friends');")
+                    oScript.Append("INSERT INTO ""AddressGroup"" (GROUP_ID, ""GroupName"") VALUES ('0003', 'Customers');")
                 End If
-                oBatch.SqlStatements.Add("INSERT INTO ""Address"" (PRINT_COUNTRY, ID, GROUP_ID, TITUL_ZA, COMPANY, SALUTATION, NAME, SURNAME, HOUSE_NUMBER, STREET_NAME, LOCALITY, POSTAL_CODE, OFFICE_BOX_NUMBER, BUILDING, SUB_BUILDING, APARTMENT, FLOOR, STREET_TYPE, BUILDING_NUMBER, DEPENDENT_LOCALITY, DOUBLE_DEPENDENT_LOCALITY, PROVINCE_ABBREVIATION, PROVINCE, ID_STATE, URBANISATION, STREET_NUMBER, STREET_DIRECTION, CIVIC_NUMBER, UNIT_NUMBER) VALUES ('1', '1', '3                   ', NULL, 'Sample Company                          ', 'Dear Sir            ', 'John                ', 'Brown               ', '3264a', 'Elizabeth', 'Fresno', '93650', '', '', '', '', '', NULL, '', '', '', 'CA', '', 'USA', ' ', '', '', '', '');")
-                oBatch.SqlStatements.Add("INSERT INTO ""Address"" (PRINT_COUNTRY, ID, GROUP_ID, TITUL_ZA, COMPANY, SALUTATION, NAME, SURNAME, HOUSE_NUMBER, STREET_NAME, LOCALITY, POSTAL_CODE, OFFICE_BOX_NUMBER, BUILDING, SUB_BUILDING, APARTMENT, FLOOR, STREET_TYPE, BUILDING_NUMBER, DEPENDENT_LOCALITY, DOUBLE_DEPENDENT_LOCALITY, PROVINCE_ABBREVIATION, PROVINCE, ID_STATE, URBANISATION, STREET_NUMBER, STREET_DIRECTION, CIVIC_NUMBER, UNIT_NUMBER) VALUES ('1', '2', '3', NULL, '', 'Pan.', 'Jan', 'Novák', '2', 'Lipová', 'Horní Ves                                         ', '12345     ', '               ', '               ', '                              ', '               ', '               ', NULL, '               ', '                              ', '                              ', '          ', '                              ', 'CZE                           ', '                              ', '                              ', '                              ', '               ', '');")
+                oScript.Append("INSERT INTO ""Address"" (PRINT_COUNTRY, ID, GROUP_ID, TITUL_ZA, COMPANY, SALUTATION, NAME, SURNAME, HOUSE_NUMBER, STREET_NAME, LOCALITY, POSTAL_CODE, OFFICE_BOX_NUMBER, BUILDING, SUB_BUILDING, APARTMENT, FLOOR, STREET_TYPE, BUILDING_NUMBER, DEPENDENT_LOCALITY, DOUBLE_DEPENDENT_LOCALITY, PROVINCE_ABBREVIATION, PROVINCE, ID_STATE, URBANISATION, STREET_NUMBER, STREET_DIRECTION, CIVIC_NUMBER, UNIT_NUMBER) VALUES ('1', '1', '3                   ', NULL, 'Sample Company                          ', 'Dear Sir            ', 'John                ', 'Brown               ', '3264a', 'Elizabeth', 'Fresno', '93650', '', '', '', '', '', NULL, '', '', '', 'CA', '', 'USA', ' ', '', '', '', '');")
+                oScript.Append("INSERT INTO ""Address"" (PRINT_COUNTRY, ID, GROUP_ID, TITUL_ZA, COMPANY, SALUTATION, NAME, SURNAME, HOUSE_NUMBER, STREET_NAME, LOCALITY, POSTAL_CODE, OFFICE_BOX_NUMBER, BUILDING, SUB_BUILDING, APARTMENT, FLOOR, STREET_TYPE, BUILDING_NUMBER, DEPENDENT_LOCALITY, DOUBLE_DEPENDENT_LOCALITY, PROVINCE_ABBREVIATION, PROVINCE, ID_STATE, URBANISATION, STREET_NUMBER, STREET_DIRECTION, CIVIC_NUMBER, UNIT_NUMBER) VALUES ('1', '2', '3', NULL, '', 'Pan.', 'Jan', 'Novák', '2', 'Lipová', 'Horní Ves                                         ', '12345     ', '               ', '               ', '                              ', '               ', '               ', NULL, '               ', '                              ', '                              ', '          ', '                              ', 'CZE                           ', '                              ', '                              ', '                              ', '               ', '');")
 
                 UserUnitDefault()
-                oBatch.SqlStatements.Add("insert into SETTING (LANG,UNIT,DEFAULT_PRINT_COUNTRY) values ('" _
+                oScript.Append("insert into SETTING (LANG,UNIT,DEFAULT_PRINT_COUNTRY) values ('" _
                                          & Thread.CurrentThread.CurrentCulture.Name & "','" _
                                          & IIf(UserUnit = SystemUnits.Inch, "inch", "mm") _
                                          & "','" _
                                          & "0" _
                                          & "');")
                 ' This is the last statement in the batch, after the seed statements.
-                oBatch.SqlStatements.Add("Update ""VERSION"" SET STATUS='ostra';")
+                oScript.Append("Update ""VERSION"" SET STATUS='ostra';")
 
+                Dim oParsed As New FbScript(oScript.ToString) : oParsed.Parse() : oBatch.AppendSqlStatements(oParsed)
                 oBatch.Execute()
                 oFbConnection.Close()
                 oFbConnection.Open()

@@ -112,7 +112,7 @@ Public Class LabelsSelection
             End If
             Dim newImage2 = New Bitmap(CInt(newImage.Width / oMereni), CInt(newImage.Height / oMereni))
             Dim newGraphic As Graphics = Graphics.FromImage(newImage2)
-            newGraphic.DrawImage(newImage, 0, 0, (newImage2.Width + 1) * oTiskObrazek.PodilVyskaObrazkuKuEtikete, (newImage2.Height + 1) * oTiskObrazek.PodilVyskaObrazkuKuEtikete)
+            newGraphic.DrawImage(newImage, 0, 0, CSng((newImage2.Width + 1) * oTiskObrazek.PodilVyskaObrazkuKuEtikete), CSng((newImage2.Height + 1) * oTiskObrazek.PodilVyskaObrazkuKuEtikete))
             Tlacitko.Image = newImage2
             Tlacitko.Text = index.ToString
         ElseIf TypeOf PrintedObject Is C_Address Then
@@ -187,7 +187,7 @@ Public Class LabelsSelection
             End If
             Dim newImage2 = New Bitmap(CInt(newImage.Width / oMereni), CInt(newImage.Height / oMereni))
             Dim newGraphic As Graphics = Graphics.FromImage(newImage2)
-            newGraphic.DrawImage(newImage, 0, 0, (newImage2.Width + 1) * oTiskObrazek.PodilVyskaObrazkuKuEtikete, (newImage2.Height + 1) * oTiskObrazek.PodilVyskaObrazkuKuEtikete)
+            newGraphic.DrawImage(newImage, 0, 0, CSng((newImage2.Width + 1) * oTiskObrazek.PodilVyskaObrazkuKuEtikete), CSng((newImage2.Height + 1) * oTiskObrazek.PodilVyskaObrazkuKuEtikete))
 
             oListOfButtons(sender.TabIndex).Image = newImage2
             oListOfButtons(sender.TabIndex).Text = sender.TabIndex.ToString

@@ -155,7 +155,7 @@ Public Class frmAddress
         chkPrintCountry.Checked = oItem.PRINT_COUNTRY
         For Each KeyValue As KeyValuePair(Of String, String) In oItem.MemoryCollection
             Try
-                getFildControl(KeyValue.Key).TextField = oItem.Item(KeyValue.Key)
+                getFildControl(KeyValue.Key).TextField = oItem.Vlastnost(KeyValue.Key)
             Catch ex As Exception
 
             End Try
@@ -166,7 +166,7 @@ Public Class frmAddress
         oItem.State = StateSelection1.SelectState
         oItem.PRINT_COUNTRY = chkPrintCountry.Checked
         For Each strPole As String In oItem.PolePrvku
-            oItem.Item(strPole) = getFildControl(strPole).TextField
+            oItem.Vlastnost(strPole) = getFildControl(strPole).TextField
         Next
     End Sub
 

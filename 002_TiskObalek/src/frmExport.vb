@@ -71,7 +71,7 @@ Public Class frmExport
             If Not oZaznamAdresy Is Nothing Then
                 radek_csv = ""
                 For Each FieldName In oZaznamAdresy.MemoryCollection
-                    radek_csv = radek_csv & oZaznamAdresy.Item(FieldName.Key).ToString.Replace(delimiter, "  ") & delimiter
+                    radek_csv = radek_csv & oZaznamAdresy.Vlastnost(FieldName.Key).ToString.Replace(delimiter, "  ") & delimiter
                 Next
             End If
             sw.WriteLine(radek_csv)

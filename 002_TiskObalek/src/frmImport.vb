@@ -53,6 +53,46 @@ Partial Public Class frmImport
 
     End Function
 
+    Private Function BuildDataTable(ByVal fileName As String, ByVal delimiter As Char) As DataTable
+        'nacte soubor do tabulky, jeden radek na radek souboru, sloupce Field0, Field1, ...
+        Dim dt As New DataTable("Adresar1")
+        Dim arrLines As String()
+        Dim arrFields As String()
+        Dim sLine As String
+        Dim oRow As DataRow
+        Dim iIndex As Integer
+        Dim iColCount As Integer = 0
+        Dim oEncoding As System.Text.Encoding
+
+        If cbCodePage.Text = "ISO-8859-2" Then
+            oEncoding = System.Text.Encoding.GetEncoding("iso-8859-2")
+        ElseIf cbCodePage.Text = "Windows-1250" Then
+            oEncoding = System.Text.Encoding.GetEncoding("Windows-1250")
+        Else
+            oEncoding = System.Text.Encoding.UTF8
+        End If
+
+        arrLines = System.IO.File.ReadAllLines(fileName, oEncoding)
+
+        For Each sLine In arrLines
+            iColCount = Math.Max(iColCount, sLine.Split(delimiter).Length)
+        Next
+        For iIndex = 0 To iColCount - 1
+            dt.Columns.Add("Field" + iIndex.ToString)
+        Next
+
+        For Each sLine In arrLines
+            arrFields = sLine.Split(delimiter)
+            oRow = dt.NewRow
+            For iIndex = 0 To arrFields.Length - 1
+                oRow.Item(iIndex) = OdstranKrajniUvozovky(arrFields(iIndex))
+            Next
+            dt.Rows.Add(oRow)
+        Next
+
+        Return dt
+    End Function
+
     Private Sub CheckData()
         'overuje jestli datagridView1 obsahuje alespon jeden radek a alespon jeden sloupec
         'overuje jestli je prirazeno alespon jedno pole
@@ -126,6 +166,7 @@ Partial Public Class frmImport
         charDelimiter = CChar(delimiter)
 
         dt = BuildDataTable(FileName, charDelimiter)
+        myTable1 = dt
 
         ' A new DataSet is made on each read, so reading again does not add a second table.
         ds1 = New DataSet

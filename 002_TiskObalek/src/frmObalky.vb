@@ -77,7 +77,7 @@ Public Class frmObalky
 
         ' Setting SelectedItem raises SelectedIndexChanged, which copies the selected template
         ' into the form and records it as LastEnvelope.
-        cbEnvelopes.SelectedItem = oSeznamEnvelopes.Item(o_setting.Last_Used_ID)
+        cbEnvelopes.SelectedItem = oSeznamEnvelopes.ItemName(o_setting.Last_Used_ID)
 
 
         'copy information from page object to form
