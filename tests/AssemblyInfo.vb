@@ -1,2 +1,0 @@
-' The programs keep one global database connection: no parallel test runs.
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
