@@ -91,7 +91,7 @@ Namespace RKControls
 
         Protected Overrides Sub OnBackColorChanged(e As EventArgs)
             MyBase.OnBackColorChanged(e)
-            nud.BackColor = BackColor
+            If BackColor.A = 255 Then nud.BackColor = BackColor
         End Sub
     End Class
 End Namespace
