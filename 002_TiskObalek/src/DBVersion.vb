@@ -159,6 +159,7 @@ Public Class DBVersion
                         End Try
                     End If
                 Next
+                dbVersion = "3.2.0.0"
             End If
 
             If dbVersion = "3.2.0.0" Then
@@ -231,6 +232,8 @@ Public Class DBVersion
                 'DOPLNIT GROUP_ID á 4 místa
                 dsCommand.UpdateCommand = New FbCommand("Update ""AddressGroup"" SET ""GROUP_ID""= LPAD(TRIM(""GROUP_ID""),4,'0')", oFbConnection)
                 dsCommand.UpdateCommand.ExecuteNonQuery()
+                dsCommand.UpdateCommand = New FbCommand("Update ""Address"" SET ""GROUP_ID""= LPAD(TRIM(""GROUP_ID""),4,'0')", oFbConnection)
+                dsCommand.UpdateCommand.ExecuteNonQuery()
                 dsCommand.UpdateCommand = New FbCommand("Update ""VERSION"" SET ""APPVERSION""='3.2.2.4'", oFbConnection)
                 dsCommand.UpdateCommand.ExecuteNonQuery()
                 dsCommand.UpdateCommand.Dispose()
@@ -244,7 +247,9 @@ Public Class DBVersion
                 ' The copy is taken before anything is dropped. File.Copy does not overwrite, so
                 ' if ENVELOPE_3224.FDB already exists it throws, the outer Catch ends the upgrade,
                 ' and nothing is dropped. Both paths are relative to the current directory.
+                oFbConnection.Close()
                 File.Copy("ENVELOPE.FDB", "ENVELOPE_3224.FDB")
+                oFbConnection.Open()
 
                 ' This changes only the database default character set. Existing columns keep
                 ' theirs, which is why the tables are dropped and re-created: the new CHAR columns
