@@ -238,7 +238,7 @@ Namespace My.Resources
         End Property
 
         '''<summary>
-        '''  Looks up a localized string similar to what kind of data to add? Old data will be deleted..
+        '''  Looks up a localized string similar to mCount addresses were added to the group mGroup..
         '''</summary>
         Public Shared ReadOnly Property to_groups_added_records() As String
             Get
