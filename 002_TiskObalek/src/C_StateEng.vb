@@ -124,7 +124,7 @@ Public Class C_StateEng
     ''' <remarks>Pokud je hodota v DataRow NULL, zapíše do Temporary objektu "".</remarks>
     Private Function TryWriteField(ByRef TemporaryOjekt As Object, ByVal Field As Object) As Boolean
         Try
-            TemporaryOjekt = IIf(IsDBNull(Field), "", Trim(Field))
+            TemporaryOjekt = If(IsDBNull(Field), "", Trim(Field))
         Catch ex As Exception
 
         End Try
