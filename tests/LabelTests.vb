@@ -1,11 +1,16 @@
 ' Label-sheet templates and label printing, through C_SeznamPagesLabels, C_PageLabels, DBPagesLabel and frmLabels.
+Imports System.Drawing.Imaging
+Imports System.Drawing.Printing
 Imports System.IO
+Imports System.Reflection
+Imports System.Runtime.InteropServices
 Imports TiskObalek
 
 Public Class LabelTests
 
     ' The templates file lies next to the program, here the test host.
     Private ReadOnly templatesFile As String = Path.Combine(Application.StartupPath, "PagesLabelsInch.xml")
+    Private ReadOnly settingsFile As String = Path.Combine(Application.StartupPath, "labelsCFG.xml")
 
     <Fact>
     Public Sub TemplateNewSaveDeleteReachTheFile()
@@ -30,4 +35,90 @@ Public Class LabelTests
         Assert.Null(New C_PageLabelsEng().GetPagesLabelsAll().ItemName("Test sheet"))
         File.Delete(templatesFile)
     End Sub
+
+    <Fact>
+    Public Sub PrintPutsLabelsInTheirCellsAndAGroupOverflowOnASecondPage()
+        StartProgram("en-US")
+        File.Delete(templatesFile)
+        File.Delete(settingsFile)
+        Using owner As New Form, form As New frmLabels
+            form.Show(owner)
+            ' Template A4 (830 x 1170), cut to 2 x 2 labels; the pitches and corner are the form's fields.
+            form.NudCountRows.Value = 2
+            form.UcLenghtVerticalDistanc.Value_Inch_x_100 = 300
+            form.UcLenghtLeftCorner.Value_Inch_x_100 = 50
+            form.UcLenghtTopCorner.Value_Inch_x_100 = 40
+            form.UcLenghtImageHeight.Value_Inch_x_100 = 80
+
+            ' Five addresses in Customers, added one by one as the address book does, then the group and a picture.
+            Dim customers As C_AddressGroup = form.AddreesEdit1.oSeznamAddressGroup(3)
+            Dim usa As C_state = New C_StateEng().GetStateAll().VychoziZeme
+            For i = 1 To 5
+                customers.Add(New C_Address With {.IsNew = True, .State = usa, .NAME = "Ann", .SURNAME = "Label" & i,
+                              .HOUSE_NUMBER = CStr(i), .STREET_NAME = "Main", .LOCALITY = "Springfield", .POSTAL_CODE = "6270" & i})
+                customers.UpdateItems()
+            Next
+            form.AddreesEdit1.TreeView1.SelectedNode = form.AddreesEdit1.TreeView1.Nodes(customers.AddressGroup_ID)
+            form.btnGroupToLabels.PerformClick()
+            Assert.Equal(2, form.UcNavigateCount1.RecordCount)
+            Dim picture As New Bitmap(40, 20)
+            Graphics.FromImage(picture).Clear(Color.Black)
+            form.TabControl1.SelectedTab = form.TabPage2
+            form.PicBoxImage.Image = picture
+            form.btnImageToLabels.PerformClick()
+
+            ' Page 1: the first four addresses row by row; page 2: the fifth, then the picture in the empty labels.
+            Dim font As Font = CType(form.cbTemplates.SelectedItem, C_PageLabels).PageLabelsFont
+            Dim cell = Function(row As Integer, column As Integer) New Point(50 + 400 * (column - 1), 40 + 300 * (row - 1))
+            Dim expected As New List(Of Bitmap)
+            For Each pageCells As C_Address() In {New C_Address() {customers(0), customers(1), customers(2), customers(3)}, New C_Address() {customers(4), Nothing, Nothing, Nothing}}
+                Dim page = NewPage()
+                Using g = Graphics.FromImage(page)
+                    For i = 0 To 3
+                        Dim at = cell(i \ 2 + 1, i Mod 2 + 1)
+                        If pageCells(i) Is Nothing Then g.DrawImage(picture, at.X, at.Y, 160, 80) Else g.DrawString(pageCells(i).Text, font, Brushes.Black, at.X, at.Y)
+                    Next
+                End Using
+                expected.Add(page)
+            Next
+
+            ' Printing starts again for the preview and for the print from it: both passes give the same two pages.
+            Dim report = CType(GetType(frmLabels).GetField("report", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form), PrintDocument)
+            Dim raise = Sub(name As String, args As EventArgs) GetType(PrintDocument).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(report, {args})
+            For pass = 1 To 2
+                raise("OnBeginPrint", New PrintEventArgs())
+                Dim printed As New List(Of Bitmap)
+                Dim more As Boolean
+                Do
+                    Dim page = NewPage()
+                    Using g = Graphics.FromImage(page)
+                        Dim args As New PrintPageEventArgs(g, New Rectangle(0, 0, 830, 1170), New Rectangle(0, 0, 830, 1170), Nothing)
+                        raise("OnPrintPage", args)
+                        more = args.HasMorePages
+                    End Using
+                    printed.Add(page)
+                Loop While more AndAlso printed.Count < 5
+                Assert.Equal(2, printed.Count)
+                For p = 0 To 1
+                    Assert.True(Pixels(expected(p)).SequenceEqual(Pixels(printed(p))), "pass " & pass & ", page " & (p + 1) & " differs")
+                Next
+            Next
+        End Using
+        File.Delete(templatesFile)
+        File.Delete(settingsFile)
+    End Sub
+
+    Private Shared Function NewPage() As Bitmap
+        Dim page As New Bitmap(830, 1170)
+        Graphics.FromImage(page).Clear(Color.White)
+        Return page
+    End Function
+
+    Private Shared Function Pixels(page As Bitmap) As Byte()
+        Dim data = page.LockBits(New Rectangle(Point.Empty, page.Size), ImageLockMode.ReadOnly, PixelFormat.Format32bppArgb)
+        Dim bytes(data.Stride * data.Height - 1) As Byte
+        Marshal.Copy(data.Scan0, bytes, 0, bytes.Length)
+        page.UnlockBits(data)
+        Return bytes
+    End Function
 End Class

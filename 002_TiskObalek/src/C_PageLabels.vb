@@ -4,7 +4,7 @@
 ''' </summary>
 Public Class C_PageLabels
     Private mvarPage_ID As String
-    Private mvarAddress As String
+    Private mvarAddress As String = ""
     Private mvarPageSizeWidth As Integer
     Private mvarPageSizeHeight As Integer
     Private mvarLeftCornerDistanc As Integer

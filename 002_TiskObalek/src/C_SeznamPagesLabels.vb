@@ -14,7 +14,7 @@ Public Class C_SeznamPagesLabels
     End Sub
 
     ''při mazání záznamu v kolekci se smaže pomoci proměnné a zároveň se maže v databázi
-    Public Sub Remove(ByRef oTemp As C_PageLabels)
+    Public Sub Remove(ByVal oTemp As C_PageLabels)
         Dim oData As New DBPagesLabel
         oData.DeletePage(oTemp.Page_ID)
         RemoveAt(List.IndexOf(oTemp))

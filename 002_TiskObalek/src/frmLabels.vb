@@ -161,6 +161,7 @@ Public Class frmLabels
         End If
 
         oSeznamSablon.Remove(cbTemplates.SelectedItem)
+        cbTemplates.SelectedIndex = 0
     End Sub
 
     Private Sub btnPrintReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrintReport.Click
