@@ -1,0 +1,194 @@
+' Envelope templates and envelope printing, through frmObalky, C_ReportObalky, C_EnvelopesEng, C_Envelope,
+' C_SeznamEnvelopes, DBEnvelopes and clsCfgEnvelopeDB.
+Imports System.Drawing.Printing
+Imports System.IO
+Imports System.Reflection
+Imports System.Text.RegularExpressions
+Imports TiskObalek
+
+Public Class EnvelopeTests
+
+    ' Both files lie next to the program, here the test host.
+    Private ReadOnly templatesFile As String = Path.Combine(Application.StartupPath, "EnvelopesInch.xml")
+    Private ReadOnly configFile As String = Path.Combine(Application.StartupPath, "envelopeCFG.xml")
+
+    ''' <summary>Gives every page a Graphics over a white bitmap of the page's size, so no printer is needed.</summary>
+    Private Class BitmapPrintController
+        Inherits PrintController
+        Public ReadOnly Pages As New List(Of Bitmap)
+
+        Public Overrides Function OnStartPage(document As PrintDocument, e As PrintPageEventArgs) As Graphics
+            Dim page As New Bitmap(e.PageBounds.Width, e.PageBounds.Height)
+            Pages.Add(page)
+            Dim g As Graphics = Graphics.FromImage(page)
+            g.Clear(Color.White)
+            Return g
+        End Function
+    End Class
+
+    Private Shared Function FormField(form As frmObalky, name As String) As Object
+        Return GetType(frmObalky).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form)
+    End Function
+
+    ''' <summary>Adds addresses to the Friends group as the address tree does; returns the group's ID.</summary>
+    Private Function AddFriends(ParamArray surnames() As String) As String
+        Dim group As C_AddressGroup = New C_AddressGroupEng().GetAddressGroupAll()(2)
+        Dim usa As C_state = New C_StateEng().GetStateAll().ItemID("USA")
+        For Each surname As String In surnames
+            Dim address As New C_Address With {.IsNew = True, .State = usa}
+            address("NAME") = "Ann"
+            address("SURNAME") = surname
+            address("HOUSE_NUMBER") = "742"
+            address("STREET_NAME") = "Evergreen"
+            address("LOCALITY") = "Fresno"
+            address("POSTAL_CODE") = "93650"
+            group.Add(address)
+            group.UpdateItems()
+        Next
+        Return group.AddressGroup_ID
+    End Function
+
+    ''' <summary>
+    ''' Prints the form's envelope document page by page into bitmaps through the handlers the form attached, and
+    ''' returns what the form's report held as receiver on each page.
+    ''' </summary>
+    Private Function PrintEnvelopes(form As frmObalky, controller As BitmapPrintController) As List(Of String)
+        Dim report As PrintDocument = FormField(form, "report")
+        Dim receivers As New List(Of String)
+        Dim pagePrinted As PrintPageEventHandler = Sub(sender, e) receivers.Add(CType(FormField(form, "cReportObalky"), C_ReportObalky).Receiver.Text)
+        AddHandler report.PrintPage, pagePrinted
+        report.PrintController = controller
+        report.Print()
+        RemoveHandler report.PrintPage, pagePrinted
+        Return receivers
+    End Function
+
+    Private Shared Function HasInk(page As Bitmap, area As Rectangle) As Boolean
+        For x As Integer = area.Left To Math.Min(area.Right, page.Width) - 1
+            For y As Integer = area.Top To Math.Min(area.Bottom, page.Height) - 1
+                If page.GetPixel(x, y).GetBrightness() < 0.5 Then Return True
+            Next
+        Next
+        Return False
+    End Function
+
+    <Fact>
+    Public Sub EnvelopePrintsTheSelectedAddressOrEveryAddressOfTheGroup()
+        StartProgram("en-US")
+        File.Delete(templatesFile)
+        Dim groupId As String = AddFriends("Walker", "Svoboda", "Mueller")
+        Using owner As New Form, form As New frmObalky
+            form.Show(owner)
+            form.chkPrintLogo.Checked = False
+            form.txtSender.Text = "Jan Novak" & vbCrLf & "Springfield"
+            Dim folder As TreeNode = form.AddreesEdit1.TreeView1.Nodes(groupId)
+
+            form.AddreesEdit1.TreeView1.SelectedNode = folder.Nodes(1)
+            Dim oneAddress As New BitmapPrintController
+            Dim receivers As List(Of String) = PrintEnvelopes(form, oneAddress)
+            Assert.Equal(1, oneAddress.Pages.Count)
+            Assert.Equal(1, receivers.Count)
+            ' The United States format: name, house number and street, place and postal code, country.
+            Assert.Equal("Ann Svoboda|742 Evergreen|Fresno 93650|UNITED STATES", Regex.Replace(receivers(0).Trim(), " +", " ").Replace(vbCrLf, "|"))
+            Dim report As C_ReportObalky = FormField(form, "cReportObalky")
+            Assert.Equal(form.txtSender.Text, report.Sender)
+            Assert.True(HasInk(oneAddress.Pages(0), New Rectangle(report.LeftMarginSender, report.TopMarginSender, 100, 30)))
+            Assert.True(HasInk(oneAddress.Pages(0), New Rectangle(report.LeftMarginReciever, report.TopMarginReciever, 100, 30)))
+
+            form.AddreesEdit1.TreeView1.SelectedNode = folder
+            Dim group As New BitmapPrintController
+            receivers = PrintEnvelopes(form, group)
+            Assert.Equal(3, group.Pages.Count)
+            Assert.Equal(3, receivers.Count)
+            For Each surname As String In {"Walker", "Svoboda", "Mueller"}
+                Assert.Single(receivers, Function(text) text.Contains(surname))
+            Next
+            Assert.All(group.Pages, Sub(page) Assert.True(HasInk(page, New Rectangle(report.LeftMarginReciever, report.TopMarginReciever, 100, 30))))
+        End Using
+        File.Delete(templatesFile)
+    End Sub
+
+    <Fact>
+    Public Sub PreviewOfAnUnregisteredCopyDrawsTheLogo()
+        StartProgram("en-US")
+        File.Delete(templatesFile)
+        Dim groupId As String = AddFriends("Walker")
+        Using owner As New Form, form As New frmObalky, logo As New Bitmap(40, 20), page As New Bitmap(900, 450)
+            form.Show(owner)
+            form.AddreesEdit1.TreeView1.SelectedNode = form.AddreesEdit1.TreeView1.Nodes(groupId).Nodes(0)
+            Using g As Graphics = Graphics.FromImage(logo)
+                g.Clear(Color.Black)
+            End Using
+            form.PictureBox1.Image = logo
+            form.chkPrintLogo.Checked = True
+            ' Mono's PrintDocument never reports a preview, so the form's handlers are called as the preview would.
+            Dim preview As PrintEventArgs = Activator.CreateInstance(GetType(PrintEventArgs), BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {PrintAction.PrintToPreview}, Nothing)
+            GetType(frmObalky).GetMethod("report_BeginPrint", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {FormField(form, "report"), preview})
+            Dim report As C_ReportObalky = FormField(form, "cReportObalky")
+            Using g As Graphics = Graphics.FromImage(page)
+                g.Clear(Color.White)
+                Dim bounds As New Rectangle(0, 0, page.Width, page.Height)
+                GetType(frmObalky).GetMethod("report_PrintPage", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {FormField(form, "report"), New PrintPageEventArgs(g, bounds, bounds, Nothing)})
+            End Using
+            Assert.True(report.PrintImage)
+            Assert.True(HasInk(page, New Rectangle(report.ImageLogoLeft, report.ImageLogoTop, 10, 10)))
+        End Using
+        File.Delete(templatesFile)
+    End Sub
+
+    <Fact>
+    Public Sub TemplateNewSaveDeleteReachTheFile()
+        StartProgram("en-US")
+        File.Delete(templatesFile)
+        Dim templates As C_SeznamEnvelopes = New C_EnvelopesEng().GetEnvelopesAll()
+        Dim count As Integer = templates.Count
+        Dim envelope As New C_Envelope With {.IsNew = True, .Page_ID = "DL"}
+        Assert.False(templates.IsUnique(envelope))
+        envelope.Page_ID = "Test envelope"
+        Assert.True(templates.IsUnique(envelope))
+        envelope.PageSizeWidth = 900
+        envelope.PageSizeHeight = 400
+        envelope.Sender_Font = New Font("Arial", 10)
+        envelope.Receiver_Font = New Font("Arial", 12, FontStyle.Bold)
+        templates.Add(envelope)
+        envelope.Update()
+        Assert.Contains("<Page_ID>Test envelope</Page_ID>", File.ReadAllText(templatesFile))
+
+        envelope.Edit()
+        envelope.Sender = "Jan Novak"
+        envelope.Sender_Font = New Font("Arial", 11, FontStyle.Italic)
+        templates.Update()
+        Dim saved As C_Envelope = New C_EnvelopesEng().GetEnvelopesAll().ItemName("Test envelope")
+        Assert.Equal("Jan Novak|900|400", saved.Sender & "|" & saved.PageSizeWidth & "|" & saved.PageSizeHeight)
+        Assert.Equal(11.0F, saved.Sender_Font.Size)
+        Assert.True(saved.Sender_Font.Italic)
+
+        templates.Remove(envelope)
+        Assert.Equal(count, templates.Count)
+        Assert.Null(New C_EnvelopesEng().GetEnvelopesAll().ItemName("Test envelope"))
+        File.Delete(templatesFile)
+    End Sub
+
+    <Fact>
+    Public Sub SavedTemplateIsSelectedWhenTheFormOpensAgain()
+        StartProgram("en-US")
+        File.Delete(templatesFile)
+        File.Delete(configFile)
+        Using owner As New Form, form As New frmObalky
+            form.Show(owner)
+            Assert.Equal("DL", CType(form.cbEnvelopes.SelectedItem, C_Envelope).Page_ID)
+            form.cbEnvelopes.SelectedItem = CType(FormField(form, "oSeznamEnvelopes"), C_SeznamEnvelopes).ItemName("Monarch")
+            form.txtSender.Text = "Jan Novak"
+            form.btnSaveSettings.PerformClick()
+        End Using
+        Assert.Contains("<Last_Used_ID>Monarch</Last_Used_ID>", File.ReadAllText(configFile))
+        Using owner As New Form, form As New frmObalky
+            form.Show(owner)
+            Assert.Equal("Monarch", form.cbEnvelopes.Text)
+            Assert.Equal("Jan Novak", form.txtSender.Text)
+            Assert.Equal(750, form.ucLenghtPageWidth.Value_Inch_x_100)
+        End Using
+        File.Delete(templatesFile)
+        File.Delete(configFile)
+    End Sub
+End Class
