@@ -137,23 +137,27 @@ Public Class EnvelopeTests
     End Sub
 
     <Fact>
-    Public Sub TemplateNewSaveDeleteReachTheFile()
+    Public Sub SelfMadeTemplatesAloneAreSavedAndReadBack()
         StartProgram("en-US")
         File.Delete(templatesFile)
         Dim templates As C_SeznamEnvelopes = New C_EnvelopesEng().GetEnvelopesAll()
-        Dim count As Integer = templates.Count
-        Dim envelope As New C_Envelope With {.IsNew = True, .Page_ID = "DL"}
-        Assert.False(templates.IsUnique(envelope))
-        envelope.Page_ID = "Test envelope"
-        Assert.True(templates.IsUnique(envelope))
-        envelope.PageSizeWidth = 900
-        envelope.PageSizeHeight = 400
-        envelope.Sender_Font = New Font("Arial", 10)
-        envelope.Receiver_Font = New Font("Arial", 12, FontStyle.Bold)
-        templates.Add(envelope)
-        envelope.Update()
+        Assert.False(templates.IsUnique(New C_Envelope With {.IsNew = True, .Page_ID = "DL"}))
+        ' As New... makes them from the form, which sets the sender's text and no Receiver.
+        For Each name As String In {"Test envelope", "Second envelope"}
+            Dim made As New C_Envelope With {.IsNew = True, .Page_ID = name, .Sender = "", .PageSizeWidth = 900, .PageSizeHeight = 400,
+                                             .Sender_Font = New Font("Arial", 10), .Receiver_Font = New Font("Arial", 12, FontStyle.Bold)}
+            Assert.True(templates.IsUnique(made))
+            templates.Add(made)
+            made.Update()
+        Next
         Assert.Contains("<Page_ID>Test envelope</Page_ID>", File.ReadAllText(templatesFile))
+        For Each template As C_Envelope In templates.Cast(Of C_Envelope)().Where(Function(t) Not t.Page_ID.EndsWith(" envelope")).ToList()
+            templates.Remove(template)
+        Next
 
+        ' After a restart the file holds only the self-made templates.
+        templates = New C_EnvelopesEng().GetEnvelopesAll()
+        Dim envelope As C_Envelope = templates.ItemName("Test envelope")
         envelope.Edit()
         envelope.Sender = "Jan Novak"
         envelope.Sender_Font = New Font("Arial", 11, FontStyle.Italic)
@@ -164,8 +168,30 @@ Public Class EnvelopeTests
         Assert.True(saved.Sender_Font.Italic)
 
         templates.Remove(envelope)
-        Assert.Equal(count, templates.Count)
-        Assert.Null(New C_EnvelopesEng().GetEnvelopesAll().ItemName("Test envelope"))
+        Assert.Equal({"Second envelope"}, New C_EnvelopesEng().GetEnvelopesAll().Cast(Of C_Envelope)().Select(Function(t) t.Page_ID))
+        File.Delete(templatesFile)
+    End Sub
+
+    <Fact>
+    Public Sub RemoveAgainShowsARemainingTemplateEachTime()
+        StartProgram("en-US")
+        File.Delete(templatesFile)
+        Dim count As Integer
+        Using owner As New Form, form As New frmObalky
+            form.Show(owner)
+            Dim templates As C_SeznamEnvelopes = FormField(form, "oSeznamEnvelopes")
+            count = templates.Count
+            For removed = 1 To 2
+                Dim shown As C_Envelope = form.cbEnvelopes.SelectedItem
+                form.btnRemoveTemplate.PerformClick()
+                Assert.Equal(count - removed, templates.Count)
+                Assert.DoesNotContain(shown, templates.Cast(Of C_Envelope)())
+                Dim selected As C_Envelope = form.cbEnvelopes.SelectedItem
+                Assert.Contains(selected, templates.Cast(Of C_Envelope)())
+                Assert.Equal(selected.PageSizeWidth, form.ucLenghtPageWidth.Value_Inch_x_100)
+            Next
+        End Using
+        Assert.Equal(count - 2, New C_EnvelopesEng().GetEnvelopesAll().Count)
         File.Delete(templatesFile)
     End Sub
 

@@ -13,7 +13,7 @@ Public Class C_Envelope
     Private mvarPageSizeWidth As Integer
     Private mvarPageSizeHeight As Integer
     Private mvarPageLeftMargin As Integer
-    Private mvarReceiver As String
+    Private mvarReceiver As String = ""
     Private mvarSender As String
     Private mvarPrintSender As Boolean
     Private mvarSender_Left As Integer

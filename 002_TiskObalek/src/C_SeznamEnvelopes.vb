@@ -54,7 +54,7 @@ Public Class C_SeznamEnvelopes
     End Sub
 
     ''při mazání záznamu v kolekci se smaže pomoci proměnné a zároveň se maže v databázni
-    Public Sub Remove(ByRef oTemp As C_Envelope)
+    Public Sub Remove(ByVal oTemp As C_Envelope)
 
         ''definice objektu
         Dim oData As DBEnvelopes

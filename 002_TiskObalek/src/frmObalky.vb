@@ -414,6 +414,7 @@ Public Class frmObalky
             MsgBox("It is Last template !!!", MsgBoxStyle.Information)
         Else
             oSeznamEnvelopes.Remove(cbEnvelopes.SelectedItem)
+            cbEnvelopes.SelectedIndex = 0
         End If
 
         ' Calling the selection handler saves and reloads the form for whatever item the combo now
