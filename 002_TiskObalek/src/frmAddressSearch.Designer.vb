@@ -50,7 +50,7 @@ Partial Class frmAddressSearch
         Me.DataGridView1.MultiSelect = False
         Me.DataGridView1.Name = "DataGridView1"
         Me.DataGridView1.ReadOnly = True
-        Me.DataGridView1.RowTemplate.Height = 15
+        Me.DataGridView1.RowTemplate.Height = 19
         Me.DataGridView1.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         '
         'clmCompany

@@ -118,12 +118,13 @@ Partial Public Class frmImport
         btnNext1.Enabled = bvalid
     End Sub
 
-    Private Sub DataGridView1_CellMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DataGridView1.CellMouseDown
-        ' A negative row index means the column header was pressed. The drag carries the column
+    Private Sub DataGridView1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DataGridView1.MouseDown
+        ' Only a press on a column header starts the drag. The drag carries the column
         ' index as an Integer, and that is the only payload the address textboxes accept.
-        If e.Button = Windows.Forms.MouseButtons.Left And e.RowIndex <= -1 Then
+        Dim oHit As DataGridView.HitTestInfo = DataGridView1.HitTest(e.X, e.Y)
+        If e.Button = Windows.Forms.MouseButtons.Left And oHit.Type = DataGridViewHitTestType.ColumnHeader Then
             Dim iColIndex As Integer
-            iColIndex = e.ColumnIndex
+            iColIndex = oHit.ColumnIndex
             DataGridView1.DoDragDrop(iColIndex, DragDropEffects.Copy)
         End If
     End Sub
