@@ -17,9 +17,10 @@ Public Class UninstallFeedBackTests
     End Sub
 
     ' Shows the dialog, types the reason and clicks a button, as a user would.
-    Private Function Run(reason As String, button As Func(Of frmUninstallRespond, Button)) As frmUninstallRespond
+    Private Function Run(reason As String, button As Func(Of frmUninstallRespond, Button), Optional appName As String = Nothing) As frmUninstallRespond
         Dim form As New frmUninstallRespond()
         form.Show()
+        If appName IsNot Nothing Then form.AppName = appName
         form.txtReasonInfo.Text = reason
         Environment.ExitCode = -1
         button(form).PerformClick()
@@ -42,10 +43,10 @@ Public Class UninstallFeedBackTests
     <Fact>
     Public Sub SubmitPostsReasonAndEndsWithCode2()
         Using server As New Listener()
-            Dim form = Run("Příliš žluťoučký kůň & 50% + more", Function(f) f.cmdOK)
+            Dim form = Run("Příliš žluťoučký kůň & 50% + more", Function(f) f.cmdOK, "Tisk & Co = Obálky 2")
             Assert.Equal(2, Environment.ExitCode)
             Assert.True(form.IsDisposed)
-            Assert.Equal(form.AppName, server.Posts.Single()("program"))
+            Assert.Equal("Tisk & Co = Obálky 2", server.Posts.Single()("program"))
             Assert.Equal("Příliš žluťoučký kůň & 50% + more", server.Posts.Single()("message"))
         End Using
     End Sub
@@ -87,6 +88,7 @@ Public Class UninstallFeedBackTests
             Assert.Equal("%26%25%2B%3D%2F%0D%0A", form.URLEncode("&%+=/" & vbCrLf))
             Assert.Equal("%C3%A9%C5%99", form.URLEncode("éř"))
             Assert.Equal("%E2%82%AC", form.URLEncode("€"))
+            Assert.Equal("a%F0%9F%98%80b", form.URLEncode("a😀b"))
         End Using
     End Sub
 

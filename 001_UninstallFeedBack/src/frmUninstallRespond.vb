@@ -55,7 +55,7 @@ Public Class frmUninstallRespond
         _WebRequest = WebRequest.Create("http://www.feedback-host.example/software/UninstallFeedBack.php")
         _WebRequest.ContentType = "application/x-www-form-urlencoded"
         Dim _PostingData As String
-        _PostingData = "program=" + AppName + "&message=" + URLEncode(txtReasonInfo.Text)
+        _PostingData = "program=" + URLEncode(AppName) + "&message=" + URLEncode(txtReasonInfo.Text)
         ' The encoded message holds only ASCII characters, so this conversion loses nothing from
         ' it.
         Dim _ByteData() As Byte = Encoding.ASCII.GetBytes(_PostingData)
@@ -67,6 +67,7 @@ Public Class frmUninstallRespond
         Try
             _Stream = _WebRequest.GetRequestStream
             _Stream.Write(_ByteData, 0, _ByteData.Length)
+            _Stream.Close()
 
             Dim _WebResponse As WebResponse
             ' The POST is not completed until the response is requested.
@@ -102,8 +103,11 @@ Public Class frmUninstallRespond
 
         For iLoop As Integer = 1 To Len(StringToEncode)
 
-            TempAns += URLEncode_Char(Mid$(StringToEncode, iLoop, 1), _
+            ' A surrogate pair is one character: both halves go to URLEncode_Char together.
+            Dim length As Integer = If(Char.IsSurrogatePair(StringToEncode, iLoop - 1), 2, 1)
+            TempAns += URLEncode_Char(Mid$(StringToEncode, iLoop, length), _
                        UsePlusRatherThanHexForSpace)
+            iLoop += length - 1
 
         Next iLoop
 
@@ -117,17 +121,17 @@ Public Class frmUninstallRespond
     End Function
 
 
-    Function URLEncode_Char(ByVal str As Char, _
+    Function URLEncode_Char(ByVal str As String, _
                             Optional ByVal UsePlusRatherThanHexForSpace As Boolean = True _
                             ) As Object
 
         Dim TempAns As String = ""
         Dim strasc As String = str
-        Dim ch As Integer = AscW(str)
+        Dim ch As Integer = If(str.Length = 2, Char.ConvertToUtf32(str, 0), AscW(str))
 
         ' Only unreserved characters pass through unchanged; every other ASCII character is
         ' percent-encoded.
-        If unreserved.IndexOf(str) <> -1 Then
+        If unreserved.IndexOf(str, StringComparison.Ordinal) <> -1 Then
             TempAns &= strasc
 
         ElseIf ch < 128 Then
@@ -147,8 +151,7 @@ Public Class frmUninstallRespond
             TempAns &= (gethex(((ch And 63) Or 128)))
 
         ElseIf ((ch > 2047) And (ch < 65536)) Then
-            ' Three-byte UTF-8 for the rest of the 16-bit range; surrogate halves land here one at
-            ' a time.
+            ' Three-byte UTF-8 for the rest of the 16-bit range.
             TempAns &= (gethex(((ch >> 12) Or 224)))
             TempAns &= (gethex((((ch >> 6) And 63) Or 128)))
             TempAns &= (gethex(((ch And 63) Or 128)))
