@@ -47,7 +47,8 @@ Public Class frmAddress
     Private Sub ApplyFormat()
         Dim oFormat As String = StateSelection1.SelectState.FORMAT
 
-        ' Hide every field first so that only the fields this country lists become visible.
+        ' Hide every field first so that only the fields this country lists become visible, each
+        ' required unless the format marks it optional.
         For Each nControl As Control In gbFields.Controls
             nControl.Visible = False
         Next
@@ -56,6 +57,7 @@ Public Class frmAddress
 
             Try
                 getFildControl(IDField).Visible = True
+                getFildControl(IDField).Required = True
             Catch ex As Exception
 
             End Try

@@ -10,9 +10,8 @@ Public Class frmAddressGroup
         Delete = 4
     End Enum
     Private Sub btnOK_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnOK.Click
-        ' The typed name is stored on the shared group object in every mode, before the mode is
-        ' looked at.
-        oAddressGroup.GroupName = txtGroupName.Text
+        ' The typed name is stored on the shared group object only when adding or renaming.
+        If ModeForm = mode.Add Or ModeForm = mode.Edit Then oAddressGroup.GroupName = txtGroupName.Text
         Select Case ModeForm
             Case mode.Add
 
