@@ -89,6 +89,41 @@ Public Class AddressTests
     End Sub
 
     <Fact>
+    Public Sub AddressWithoutPrintCountryFlagLoads()
+        StartProgram("en-US")
+        Dim id As String = NewGroupWithTwoAddresses().AddressGroup_ID
+        Scalar("update ""Address"" set PRINT_COUNTRY = null")
+        Dim group As C_AddressGroup = Reload()(CInt(id))
+        Assert.Equal("False|False", String.Join("|", From address In group.Cast(Of C_Address)() Select address.PRINT_COUNTRY))
+    End Sub
+
+    <Fact>
+    Public Sub StateListUpdateSavesTheSalutationOption()
+        StartProgram("en-US")
+        Dim states As C_SeznamStatu = New C_StateEng().GetStateAll()
+        states.ItemID("CZE").OPTION_SALUTATION = "Dr.|Ing."
+        states.ItemID("CZE").IsEdit = True
+        states.Update()
+        RestartProgram()
+        Assert.Equal("Dr.|Ing.", New C_StateEng().GetStateAll().ItemID("CZE").OPTION_SALUTATION)
+    End Sub
+
+    ' Under Danish its country (DNK) is not in the list: btnAddAddress gives the US default and frmAddress opens on it.
+    <Fact>
+    Public Sub AddressDialogUnderACultureWithoutItsCountry()
+        StartProgram("da-DK")
+        Using form As New Form(), edit As New addreesEdit(), timer As New Timer With {.Interval = 200}
+            form.Controls.Add(edit)
+            form.Show()
+            edit.TreeView1.SelectedNode = edit.TreeView1.Nodes("0002")
+            AddHandler timer.Tick, Sub() DirectCast(Application.OpenForms("frmAddress"), frmAddress).btnOK.PerformClick()
+            timer.Start()
+            edit.btnAddAddress.PerformClick()
+        End Using
+        Assert.Equal("USA", Reload()(2)(0).ID_STATE)
+    End Sub
+
+    <Fact>
     Public Sub AddressEditAndDelete()
         StartProgram("en-US")
         Dim id As String = NewGroupWithTwoAddresses().AddressGroup_ID
@@ -159,10 +194,13 @@ Public Class AddressTests
                 "Mr. John Smith |Acme|Main 12|93650   Fresno|")>
     <InlineData("", False, "NAME=John;STREET_NAME=Main;HOUSE_NUMBER=12;POSTAL_CODE=93650;LOCALITY=Fresno",
                 "Main 12|93650   Fresno|")>
-    Public Sub TextFollowsTheCountryFormat(country As String, printCountry As Boolean, fields As String, expected As String)
+    <InlineData("USA", False, "NAME=John;SURNAME=Smith;LOCALITY=Fresno", "Smith  John|Fresno", "[<SURNAME>[<SPACE><NAME>]<BR>][<COMPANY><BR>]<LOCALITY>")>
+    Public Sub TextFollowsTheCountryFormat(country As String, printCountry As Boolean, fields As String, expected As String, Optional format As String = Nothing)
         StartProgram("en-US")
         Dim address As New C_Address With {.ID_STATE = "", .PRINT_COUNTRY = printCountry}
         If country <> "" Then address.State = New C_StateEng().GetStateAll().ItemID(country)
+        ' As StateSelection's save in admin mode: the edited format replaces the country's.
+        If format IsNot Nothing Then address.State.FORMAT = format
         Fill(address, fields)
         Assert.Equal(expected.Replace("|", vbCrLf), address.Text)
     End Sub

@@ -386,8 +386,9 @@ Public Class C_Address
                     If Zapis Then
                         item = item.Replace(Radek, "")
                     Else
-                        ' Keeps the content, removing every "[" before konec and the "]" at konec.
-                        item = item.Substring(0, konec).Replace("[", "") & item.Substring(konec + 1)
+                        ' Keeps the content, removing only this section's "[" at zacatek and "]" at
+                        ' konec, so an outer section keeps its brackets for a later pass.
+                        item = item.Remove(konec, 1).Remove(zacatek, 1)
                     End If
                 Loop
                 ' Line breaks are expanded before fields are filled in, so "<BR>" inside a field

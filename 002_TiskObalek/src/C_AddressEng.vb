@@ -86,7 +86,7 @@ Public Class C_AddressEng
 
             End Try
 
-            .PRINT_COUNTRY = IIf(Radek("PRINT_COUNTRY") = 1, True, False)
+            .PRINT_COUNTRY = IIf(Not IsDBNull(Radek("PRINT_COUNTRY")) AndAlso Radek("PRINT_COUNTRY") = 1, True, False)
             TryWriteField(.ID_STATE, Radek("ID_STATE"))
             For Each Prvek As String In .PolePrvku
                 ' VB copies a ByRef property argument back through its setter, so the value

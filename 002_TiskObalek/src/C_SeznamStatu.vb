@@ -599,8 +599,8 @@ Public Class C_SeznamStatu
     ''' alone. The result is always True and says nothing about whether any write succeeded.
     ''' </summary>
     Public Function Update() As Boolean
-        For Each oEnvelope As C_Envelope In Me.InnerList
-            If oEnvelope.Dirty Then oEnvelope.Update()
+        For Each oState As C_state In Me.InnerList
+            If oState.Dirty Then oState.Update()
         Next
         Return True
     End Function

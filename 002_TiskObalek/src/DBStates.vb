@@ -23,6 +23,7 @@ Public Class DBStates
         dsCommand.UpdateCommand = New FbCommand("Update ""STATES"" SET ""CODE""=@CODE,""COUNTRY_NAME""=@COUNTRY_NAME" _
                                                 & ",""STATE_NAME""=@STATE_NAME" _
                                                 & ",""FORMAT""=@FORMAT" _
+                                                & ",""OPTION_SALUTATION""=@OPTION_SALUTATION" _
                                                 & ",""OPTION_STREET_TYPE""=@OPTION_STREET_TYPE" _
                                                 & ",""OPTION_PROVINCE_ABBREVIATION""=@OPTION_PROVINCE_ABBREVIATION" _
                                                 & ",""OPTION_PROVINCE""=@OPTION_PROVINCE" _
@@ -31,6 +32,7 @@ Public Class DBStates
         dsCommand.UpdateCommand.Parameters.AddWithValue("@COUNTRY_NAME", COUNTRY_NAME)
         dsCommand.UpdateCommand.Parameters.AddWithValue("@STATE_NAME", STATE_NAME)
         dsCommand.UpdateCommand.Parameters.AddWithValue("@FORMAT", FORMAT)
+        dsCommand.UpdateCommand.Parameters.AddWithValue("@OPTION_SALUTATION", OPTION_SALUTATION)
         dsCommand.UpdateCommand.Parameters.AddWithValue("@OPTION_STREET_TYPE", OPTION_STREET_TYPE)
         dsCommand.UpdateCommand.Parameters.AddWithValue("@OPTION_PROVINCE_ABBREVIATION", OPTION_PROVINCE_ABBREVIATION)
         dsCommand.UpdateCommand.Parameters.AddWithValue("@OPTION_PROVINCE", OPTION_PROVINCE)
@@ -39,12 +41,13 @@ Public Class DBStates
         ' True is returned whatever the affected row count, even when no row has this ID. Database
         ' errors reach the caller as exceptions.
         dsCommand.UpdateCommand.ExecuteNonQuery()
+        dsCommand.UpdateCommand.Dispose()
         Return True
     End Function
 
     ''' <summary>
-    ''' ID_STATE comes from the caller and is not generated here. The empty Finally catches nothing,
-    ''' so insert errors reach the caller.
+    ''' ID_STATE comes from the caller and is not generated here. The Finally only disposes the
+    ''' command and catches nothing, so insert errors reach the caller.
     ''' </summary>
     Public Function Insert(ByVal ID_STATE As String,
                             ByVal CODE As String,
@@ -86,6 +89,7 @@ Public Class DBStates
             oCommand.ExecuteNonQuery()
 
         Finally
+            oCommand.Dispose()
         End Try
         Return True
     End Function
@@ -97,6 +101,7 @@ Public Class DBStates
         dsCommand.DeleteCommand = New FbCommand("Delete from ""STATES"" where ""ID_STATE""=@ID_STATE", oFbConnection)
         dsCommand.DeleteCommand.Parameters.AddWithValue("@ID_STATE", STATES_ID)
         dsCommand.DeleteCommand.ExecuteNonQuery()
+        dsCommand.DeleteCommand.Dispose()
         Return True
     End Function
 
@@ -119,6 +124,7 @@ Public Class DBStates
         dsCommand.UpdateCommand.Parameters.AddWithValue("@FORMAT", FORMAT)
         dsCommand.UpdateCommand.Parameters.AddWithValue("@ID_STATE", ID_STATE)
         dsCommand.UpdateCommand.ExecuteNonQuery()
+        dsCommand.UpdateCommand.Dispose()
 
         Return True
     End Function

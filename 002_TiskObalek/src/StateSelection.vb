@@ -41,7 +41,7 @@ Public Class StateSelection
     End Property
 
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ComboBox1.SelectedIndexChanged
-        txtFORMAT.Text = ComboBox1.SelectedItem.format
+        txtFORMAT.Text = If(ComboBox1.SelectedItem Is Nothing, "", ComboBox1.SelectedItem.format)
         RaiseEvent SelectedIndexChanged(sender, e)
     End Sub
 

@@ -28,10 +28,10 @@ Public Class addreesEdit
         newAddressGroup.IsNew = True
         oForm.oAddressGroup = newAddressGroup
         oForm.ModeForm = frmAddressGroup.mode.Add
+        oForm.oSeznamAddressGroup = Me.oSeznamAddressGroup
         ' The group is added to the list and saved only on OK, and the tree node is created after
         ' Update.
         IF oForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            oForm.oSeznamAddressGroup = Me.oSeznamAddressGroup
             Me.oSeznamAddressGroup.Add(newAddressGroup)
             newAddressGroup.Update()
             Me.TreeView1.Nodes.Add(newAddressGroup.AddressGroup_ID, newAddressGroup.GroupName)
@@ -91,7 +91,8 @@ Public Class addreesEdit
         newAdresa.IsNew = True
         Dim oStateEng As New C_StateEng
         Dim seznamZemi As C_SeznamStatu = oStateEng.GetStateAll()
-        newAdresa.State = seznamZemi.VychoziZeme
+        ' A culture whose country is not in the list gets the US default, as an unlisted culture does.
+        newAdresa.State = If(seznamZemi.VychoziZeme, seznamZemi.ItemID("USA"))
         newAdresa.PRINT_COUNTRY = oApplicationSettings.Default_print_country
         oForm.ModeForm = frmAddress.mode.Add
         oForm.oItem = newAdresa
