@@ -217,4 +217,63 @@ Public Class EnvelopeTests
         File.Delete(templatesFile)
         File.Delete(configFile)
     End Sub
+
+    <Fact>
+    Public Sub MillimetreTemplatesAreConvertedOnceAndEveryChangeKeepsOneRowEach()
+        StartProgram("en-US")
+        File.Delete(templatesFile)
+        Dim oldFile As String = Path.Combine(Application.StartupPath, "Envelopes.xml")
+        Dim lengths = {"PageSizeWidth", "PageSizeHeight", "Sender_Left", "Sender_Top", "Receiver_Left", "Receiver_Top", "ImageLogoTop", "ImageLogoLeft", "ImageLogoHeight", "ImageLogoWidth"}
+        Dim row As Func(Of String, String) = Function(id) "<Envelopes><Page_ID>" & id & "</Page_ID>" & String.Concat(lengths.Select(Function(c) $"<{c}>254</{c}>")) & "<Receiver/><Sender/><PrintSender/><Rotate/><Sender_Font/><Receiver_Font/><PrintImage/></Envelopes>"
+        File.WriteAllText(oldFile, "<NewDataSet>" & row("A") & row("B") & "</NewDataSet>")
+        ' First start with only an older millimetre file, without PageLeftMargin: 254 mm become 10.00 in.
+        Dim templates As C_SeznamEnvelopes = New C_EnvelopesEng().GetEnvelopesAll()
+        File.Delete(oldFile)
+        Assert.Equal({"A|1000", "B|1000"}, templates.Cast(Of C_Envelope)().Select(Function(t) t.Page_ID & "|" & t.PageSizeWidth))
+
+        ' An edited template that is then deleted saves and deletes through one data layer object.
+        Dim envelope As C_Envelope = templates.ItemName("A")
+        envelope.Edit()
+        envelope.Delete()
+        Assert.True(envelope.Update())
+        Assert.Equal({"B"}, New C_EnvelopesEng().GetEnvelopesAll().Cast(Of C_Envelope)().Select(Function(t) t.Page_ID))
+        File.Delete(templatesFile)
+    End Sub
+
+    <Fact>
+    Public Sub RestoringTheFormFromMinimizedToMaximizedShowsTheOwnerAgain()
+        StartProgram("en-US")
+        File.Delete(templatesFile)
+        ' Without a window manager Mono neither minimizes nor maximizes, so the form's handler gets a
+        ' window in the states a manager would report.
+        Dim resize As MethodInfo = GetType(frmObalky).GetMethod("frmObalky_Resize", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Using owner As New Form, form As New frmObalky, window As New Form With {.WindowState = FormWindowState.Minimized}
+            owner.Show()
+            form.Show(owner)
+            resize.Invoke(form, {window, EventArgs.Empty})
+            Assert.False(owner.Visible)
+            window.WindowState = FormWindowState.Maximized
+            resize.Invoke(form, {window, EventArgs.Empty})
+            Assert.True(owner.Visible)
+        End Using
+        File.Delete(templatesFile)
+    End Sub
+
+    <Fact>
+    Public Sub ChoosingALogoFileThatIsNoImageLeavesTheFormWorking()
+        Dim notImage As String = Path.Combine(StartProgram("en-US"), "notes.txt")
+        File.WriteAllText(notImage, "no image")
+        File.Delete(templatesFile)
+        Using owner As New Form, form As New frmObalky, timer As New Timer With {.Interval = 200}
+            form.Show(owner)
+            GetType(frmObalky).GetField("FileImage", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(form, notImage)
+            ' Accepts the file dialog (it offers notImage) and then the message.
+            AddHandler timer.Tick, Sub() Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal)?.AcceptButton?.PerformClick()
+            timer.Start()
+            form.TabControl1.SelectedTab = form.TabPage2
+            form.btnChooseFileImage.PerformClick()
+            Assert.Equal(notImage, form.txtImagePath.Text)
+        End Using
+        File.Delete(templatesFile)
+    End Sub
 End Class

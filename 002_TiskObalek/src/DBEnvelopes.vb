@@ -54,6 +54,7 @@ Public Class DBEnvelopes
                            Rotate As Boolean, Sender_Font As Font, Receiver_Font As Font, PrintImage As Boolean, _
                            ImageLogoTop As Integer, ImageLogoLeft As Integer, ImageLogoHeight As Integer, _
                            ImageLogoWidth As Integer) As Boolean
+        oDataSet.Clear()
         oDataSet.ReadXml(DBListEnvelopes_filename)
         Dim oTable As System.Data.DataTable
         oTable = oDataSet.Tables("Envelopes")
@@ -101,6 +102,7 @@ Public Class DBEnvelopes
                                 Rotate As Boolean, Sender_Font As Font, Receiver_Font As Font, PrintImage As Boolean, _
                                 ImageLogoTop As Integer, ImageLogoLeft As Integer, ImageLogoHeight As Integer, _
                                 ImageLogoWidth As Integer) As Boolean
+        oDataSet.Clear()
         oDataSet.ReadXml(DBListEnvelopes_filename)
         Dim oRow As System.Data.DataRow
         Dim oTable As System.Data.DataTable
@@ -139,6 +141,7 @@ Public Class DBEnvelopes
     ''' returns True.
     ''' </summary>
     Public Function DeletePage(ByVal Page_ID As String) As Boolean
+        oDataSet.Clear()
         oDataSet.ReadXml(DBListEnvelopes_filename)
         Dim oRow As System.Data.DataRow
         Dim oTable As System.Data.DataTable
@@ -156,10 +159,11 @@ Public Class DBEnvelopes
 
     End Function
     ''' <summary>
-    ''' Returns the shared field itself, not a copy. Rows a caller adds or changes stay in the
-    ''' DataSet that later calls read into and write from.
+    ''' Returns the shared field itself, not a copy. The next call on this instance empties it and
+    ''' reads the file again, so rows a caller adds or changes there are not saved.
     ''' </summary>
     Public Function GetAllRecords() As DataSet
+        oDataSet.Clear()
         oDataSet.ReadXml(DBListEnvelopes_filename)
         GetAllRecords = oDataSet
     End Function
@@ -508,8 +512,11 @@ Public Class DBEnvelopes
                 oRow.Item("PageLeftMargin") = 0
             Next
             oDataSet.WriteXml(DBListEnvelopes_filename_old_mm)
+            oDataSet.Clear()
         Else
-            oDataSet.RejectChanges()
+            ' Clear, not RejectChanges: rows that ReadXml accepted would stay, and later calls would
+            ' read the inch file next to them.
+            oDataSet.Clear()
         End If
         Return True
     End Function
