@@ -183,6 +183,8 @@ Public Class frmObalky
             oPreview.Name = My.Resources.texty.print_envelope
             oPreview.ShowDialog()
         End If
+        oPreview.Dispose()
+        tDialogPrint.Dispose()
     End Sub
     Private Sub btnPrintReport_Click_DoVerze3112(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
@@ -474,7 +476,12 @@ Public Class frmObalky
         End If
         txtImagePath.Text = FileImage
         PictureBox1.ImageLocation = FileImage
-        PictureBox1.Load()
+        Try
+            PictureBox1.Load()
+        Catch ex As Exception
+            MsgBox(My.Resources.texty.ImageIsntInFolder + FileImage)
+            Exit Sub
+        End Try
 
         ' The starting logo size treats one pixel as one hundredth of an inch, capped at 600 (6.00
         ' in) on each axis separately. A 1200 x 300 px image starts at 6.00 x 3.00 in, which no
@@ -664,14 +671,14 @@ Public Class frmObalky
 
 
     ''' <summary>
-    ''' Minimizing this form hides its owner as well. Restoring shows the owner again, but only once
-    ''' loading has finished.
+    ''' Minimizing this form hides its owner as well. Restoring, to normal or maximized, shows the
+    ''' owner again, but only once loading has finished.
     ''' </summary>
     Private Sub frmObalky_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         Dim resizedForm As Form = sender
         If resizedForm.WindowState = FormWindowState.Minimized Then
             Me.Owner.Visible = False
-        ElseIf resizedForm.WindowState = FormWindowState.Normal And FormLoaded Then
+        ElseIf FormLoaded Then
             Me.Owner.Visible = True
         End If
     End Sub
