@@ -30,6 +30,12 @@ Public Class LabelTests
         templates.Update()
         Assert.Equal(7, New C_PageLabelsEng().GetPagesLabelsAll().ItemName("Test sheet").RowsCount)
 
+        ' Cancel after an edit brings back every field, the font included.
+        sheet.Edit()
+        sheet.PageLabelsFont = New Font("Arial", 20)
+        sheet.Cancel()
+        Assert.Equal(10.0F, sheet.PageLabelsFont.Size)
+
         templates.Remove(sheet)
         Assert.Equal(2, templates.Count)
         Assert.Null(New C_PageLabelsEng().GetPagesLabelsAll().ItemName("Test sheet"))
@@ -103,6 +109,64 @@ Public Class LabelTests
                     Assert.True(Pixels(expected(p)).SequenceEqual(Pixels(printed(p))), "pass " & pass & ", page " & (p + 1) & " differs")
                 Next
             Next
+        End Using
+        File.Delete(templatesFile)
+        File.Delete(settingsFile)
+    End Sub
+
+    <Fact>
+    Public Sub TemplateFileHoldsEachTemplateOnceAndConvertsMillimetres()
+        File.Delete(templatesFile)
+        ' One data layer read twice, and a template edited and deleted in one Update (UpdatePage, then DeletePage).
+        Dim db As New DBPagesLabel
+        db.GetAllRecords()
+        Assert.Equal(2, db.GetAllRecords().Tables(0).Rows.Count)
+        Dim templates As C_SeznamPagesLabels = New C_PageLabelsEng().GetPagesLabelsAll()
+        templates(0).Edit()
+        templates(0).Delete()
+        templates(0).Update()
+        Assert.Equal({"A5"}, New C_PageLabelsEng().GetPagesLabelsAll().Cast(Of C_PageLabels)().Select(Function(t) t.Page_ID))
+
+        ' The old millimetre file (here A5 with pitches of 220 and 100 mm) becomes hundredths of an inch.
+        Dim mmFile As String = Path.Combine(Application.StartupPath, "PagesLabels.xml")
+        File.Move(templatesFile, mmFile)
+        Dim a5 As C_PageLabels = New C_PageLabelsEng().GetPagesLabelsAll()(0)
+        File.Delete(mmFile)
+        File.Delete(templatesFile)
+        Assert.Equal({2295, 3256, 866, 394}, {a5.PageSizeWidth, a5.PageSizeHeight, a5.ColumnsDistanc, a5.RowsDistanc})
+    End Sub
+
+    <Fact>
+    Public Sub LabelsFormTakesAStrayClickANonPictureAndAFailedSave()
+        Dim folder As String = StartProgram("en-US")
+        File.Delete(templatesFile)
+        File.Delete(settingsFile)
+        Using owner As New Form, form As New frmLabels, timer As New Timer With {.Interval = 200}
+            form.Show(owner)
+            ' A click on the label grid's own surface, outside its buttons, opens nothing.
+            GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form.LabelsSelection1, {EventArgs.Empty})
+
+            ' The image button before any picture is chosen fills nothing; a file that is no picture, accepted in the file dialog, gives a message.
+            form.TabControl1.SelectedTab = form.TabPage2
+            form.btnImageToLabels.PerformClick()
+            Assert.False(form.LabelsSelection1.PripravenKTisku)
+            Dim notes As String = Path.Combine(folder, "notes.txt")
+            File.WriteAllText(notes, "no picture")
+            GetType(frmLabels).GetField("FileImage", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(form, notes)
+            AddHandler timer.Tick, Sub() Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList().ForEach(Sub(f) If f.AcceptButton IsNot Nothing Then f.AcceptButton.PerformClick() Else f.Close())
+            timer.Start()
+            form.btnChooseFileImage.PerformClick()
+            Assert.Equal(notes, form.txtImagePath.Text)
+
+            ' A new template under a taken name can't be saved when the user leaves it: it stays selected and takes later edits.
+            Dim taken As New C_PageLabels With {.IsNew = True, .Page_ID = "A5", .PageSizeWidth = 583, .PageSizeHeight = 827, .RowsDistanc = 100, .RowsCount = 8, .ColumnsCount = 2, .PageLabelsFont = New Font("Arial", 10)}
+            Dim templates = CType(form.cbTemplates.DataSource, C_SeznamPagesLabels)
+            templates.Add(taken)
+            form.cbTemplates.SelectedItem = taken
+            form.cbTemplates.SelectedItem = templates(0)
+            Assert.Same(taken, form.cbTemplates.SelectedItem)
+            form.NudCountRows.Value = 5
+            Assert.Equal(5, taken.RowsCount)
         End Using
         File.Delete(templatesFile)
         File.Delete(settingsFile)

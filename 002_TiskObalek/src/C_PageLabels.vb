@@ -218,6 +218,7 @@ Public Class C_PageLabels
         old_mvarRowsDistanc = mvarRowsDistanc
         old_mvarColumnsCount = mvarColumnsCount
         old_mvarRowsCount = mvarRowsCount
+        old_mvarPageLabelsFont = mvarPageLabelsFont
 
 
         ''nastavím samotnou editaci příznakem je edit
@@ -254,6 +255,7 @@ Public Class C_PageLabels
             mvarRowsDistanc = old_mvarRowsDistanc
             mvarColumnsCount = old_mvarColumnsCount
             mvarRowsCount = old_mvarRowsCount
+            mvarPageLabelsFont = old_mvarPageLabelsFont
             mvarIsEdit = False
         End If
         mvarIsNew = False

@@ -22,9 +22,8 @@ Public Class C_PageLabelsEng
                 Dim oPageLabel As New C_PageLabels
                 With oPageLabel
                     .Page_ID = row.Item("Page_ID")
-                    ' All columns share one Try, so the first failing column skips every later one
-                    ' and leaves them at 0 or Nothing. Unlike envelopes, a font that cannot be
-                    ' read leaves PageLabelsFont as Nothing.
+                    ' All columns share one Try, so a row with any column that cannot be read,
+                    ' the font included, is left out of the list.
                     Try
                         ' A null address becomes an empty string.
                         .Address = IIf(IsDBNull(row.Item("Address")), "", row.Item("Address"))
@@ -38,7 +37,7 @@ Public Class C_PageLabelsEng
                         .RowsCount = row.Item("RowsCount")
                         .PageLabelsFont = DeserializeFontObject(row.Item("PageLabelsFont"))
                     Catch ex As Exception
-
+                        Continue For
                     End Try
                     ''defaultně jedno IsNew = false (=musí tam být následující 4 řádky)
                     .IsNew = False

@@ -44,6 +44,7 @@ Public Class DBPagesLabel
                                 ) As Boolean
 
         ' The file is read on every call, so changes made to the file between calls are picked up.
+        oDataSet.Clear()
         oDataSet.ReadXml(DBListPagesLabels_filename)
         Dim oTable As DataTable = oDataSet.Tables("PagesLabels")
         For Each oRow As DataRow In oTable.Rows
@@ -81,6 +82,7 @@ Public Class DBPagesLabel
                                  ByVal PageLabelsFont As Font
                                 ) As Boolean
 
+        oDataSet.Clear()
         oDataSet.ReadXml(DBListPagesLabels_filename)
         Dim oRow As DataRow
         Dim oTable As DataTable = oDataSet.Tables("PagesLabels")
@@ -109,6 +111,7 @@ Public Class DBPagesLabel
 
     Public Function DeletePage(ByVal Page_ID As String) As Boolean
 
+        oDataSet.Clear()
         oDataSet.ReadXml(DBListPagesLabels_filename)
         Dim oTable As DataTable = oDataSet.Tables("PagesLabels")
         For Each oRow As DataRow In oTable.Rows
@@ -128,6 +131,7 @@ Public Class DBPagesLabel
     ''' </summary>
     Public Function GetAllRecords() As DataSet
 
+        oDataSet.Clear()
         oDataSet.ReadXml(DBListPagesLabels_filename)
         Return (oDataSet)
     End Function
@@ -210,8 +214,8 @@ Public Class DBPagesLabel
             oDataSetDataRowMM.Item("LeftCornerDistanc") = ((CDbl(oDataSetDataRowMM.Item("LeftCornerDistanc")) / KONST_INCH) * 100)  '  Mili to  INCH 
             oDataSetDataRowMM.Item("UpCornerDistanc") = ((CDbl(oDataSetDataRowMM.Item("UpCornerDistanc")) / KONST_INCH) * 100) '  Mili to  INCH 
 
-            oDataSetDataRowMM.Item("ColumnsDistanc") = ((CDbl(oDataSetDataRowMM.Item("ColumnsDistanc")) / KONST_INCH) * 10) ' INCH 
-            oDataSetDataRowMM.Item("RowsDistanc") = ((CDbl(oDataSetDataRowMM.Item("RowsDistanc")) / KONST_INCH) * 10) ' INCH 
+            oDataSetDataRowMM.Item("ColumnsDistanc") = ((CDbl(oDataSetDataRowMM.Item("ColumnsDistanc")) / KONST_INCH) * 100) ' INCH 
+            oDataSetDataRowMM.Item("RowsDistanc") = ((CDbl(oDataSetDataRowMM.Item("RowsDistanc")) / KONST_INCH) * 100) ' INCH 
         Next
         ' The converted rows go to the inch file name. The millimetre file is left in place and is
         ' not read again while the inch file exists.

@@ -95,6 +95,7 @@ Public Class LabelsSelection
     End Sub
 
     Private Sub ZobrazTisknutyPrvek(ByRef PrintedObject As Object, ByRef index As Integer, ByRef Tlacitko As Button)
+        If Tlacitko.Image IsNot Nothing Then Tlacitko.Image.Dispose()
         If PrintedObject Is Nothing Then
             Tlacitko.Text = (index + 1).ToString
             Tlacitko.Image = Nothing
@@ -113,8 +114,10 @@ Public Class LabelsSelection
             Dim newImage2 = New Bitmap(CInt(newImage.Width / oMereni), CInt(newImage.Height / oMereni))
             Dim newGraphic As Graphics = Graphics.FromImage(newImage2)
             newGraphic.DrawImage(newImage, 0, 0, CSng((newImage2.Width + 1) * oTiskObrazek.PodilVyskaObrazkuKuEtikete), CSng((newImage2.Height + 1) * oTiskObrazek.PodilVyskaObrazkuKuEtikete))
+            newGraphic.Dispose()
+            newImage.Dispose()
             Tlacitko.Image = newImage2
-            Tlacitko.Text = index.ToString
+            Tlacitko.Text = (index + 1).ToString
         ElseIf TypeOf PrintedObject Is C_Address Then
             Tlacitko.Text = NazevAdresy(PrintedObject)
             Tlacitko.Image = Nothing
@@ -128,7 +131,7 @@ Public Class LabelsSelection
         Return IIf(oAdresa.COMPANY.Length > 0, oAdresa.COMPANY + "... " + oAdresa.SURNAME, oAdresa.SURNAME + " " + oAdresa.NAME)
     End Function
 
-    Private Sub btnTestNumButtons_Click(sender As Button, e As EventArgs) Handles MyBase.Click
+    Private Sub btnTestNumButtons_Click(sender As Button, e As EventArgs)
         Dim frmLabelEditForm As New frmLabel_edit
         ' The button's position plus the page offset gives the label's index. Whatever the dialog
         ' leaves in TisknutyPrvek is written back, including Nothing.
@@ -188,9 +191,12 @@ Public Class LabelsSelection
             Dim newImage2 = New Bitmap(CInt(newImage.Width / oMereni), CInt(newImage.Height / oMereni))
             Dim newGraphic As Graphics = Graphics.FromImage(newImage2)
             newGraphic.DrawImage(newImage, 0, 0, CSng((newImage2.Width + 1) * oTiskObrazek.PodilVyskaObrazkuKuEtikete), CSng((newImage2.Height + 1) * oTiskObrazek.PodilVyskaObrazkuKuEtikete))
+            newGraphic.Dispose()
+            newImage.Dispose()
 
+            If oListOfButtons(sender.TabIndex).Image IsNot Nothing Then oListOfButtons(sender.TabIndex).Image.Dispose()
             oListOfButtons(sender.TabIndex).Image = newImage2
-            oListOfButtons(sender.TabIndex).Text = sender.TabIndex.ToString
+            oListOfButtons(sender.TabIndex).Text = (index + 1).ToString
         End If
 
     End Sub

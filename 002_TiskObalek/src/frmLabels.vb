@@ -97,6 +97,7 @@ Public Class frmLabels
                 ' SelectedIndexChanged raised by that returns at once because FormLoaded is False.
                 If LastTemplate.Update = False Then
                     cbTemplates.SelectedItem = LastTemplate
+                    FormLoaded = True
                     Exit Sub
                 End If
             End If
@@ -216,6 +217,8 @@ Public Class frmLabels
                 objPreview.Name = My.Resources.texty.print_labels
                 objPreview.ShowDialog()
             End If
+        frmPrintDialog.Dispose()
+        objPreview.Dispose()
     End Sub
 
     Private Sub report_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
@@ -342,7 +345,11 @@ Public Class frmLabels
         PicBoxImage.ImageLocation = FileImage
         ' Load runs synchronously, so PicBoxImage.Image is ready for the drag or for the image
         ' button.
-        PicBoxImage.Load()
+        Try
+            PicBoxImage.Load()
+        Catch ex As Exception
+            MsgBox(My.Resources.texty.ImageIsntInFolder + FileImage)
+        End Try
     End Sub
 
     ''' <summary>
@@ -350,7 +357,7 @@ Public Class frmLabels
     ''' height and its maximum.
     ''' </summary>
     Private Sub PicBoxImage_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles PicBoxImage.MouseDown
-        If e.Button <> Windows.Forms.MouseButtons.Left Then Return
+        If e.Button <> Windows.Forms.MouseButtons.Left OrElse PicBoxImage.Image Is Nothing Then Return
 
         Dim Label As C_ImageLabel
         Dim PicBox As PictureBox = CType(sender, PictureBox) 'Převod řídícího na daný prvek
@@ -524,7 +531,7 @@ Public Class frmLabels
 
     Private Sub btnImageToLabels_Click(sender As System.Object, e As System.EventArgs) Handles btnImageToLabels.Click
         Dim PicBoxImage As PictureBox = Me.PicBoxImage
-
+        If PicBoxImage.Image Is Nothing Then Return
 
         Dim Label As New C_ImageLabel
         Label.VlozObrazek(PicBoxImage.Image, UcLenghtImageHeight.Value_Inch_x_100, UcLenghtImageHeight.Maximum_Inch_x_100)
