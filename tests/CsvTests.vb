@@ -10,7 +10,7 @@ Public Class CsvTests
     Private Shared ReadOnly NL As String = Environment.NewLine
 
     ''' <summary>Runs the action while a timer accepts every modal window it opens (message box, save dialog).</summary>
-    Private Shared Sub AcceptModals(action As Action)
+    Friend Shared Sub AcceptModals(action As Action)
         Using timer As New Timer With {.Interval = 200}
             AddHandler timer.Tick, Sub()
                                        For Each modal In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()

@@ -53,4 +53,24 @@ Public Class StartTests
         Assert.Equal(3, CInt(Scalar("select count(*) from ""AddressGroup""")))
         Assert.Equal(2, CInt(Scalar("select count(*) from ""Address""")))
     End Sub
+
+    <Fact>
+    Public Sub UpgradeFrom3224RebuildsWholeOrNothing()
+        StartProgram("en-US")
+        Scalar("update ""Address"" set STREET_TYPE = 'Avenue' where ID = 1")
+        Scalar("update VERSION set APPVERSION = '3.2.2.4'")
+        ' Another attachment reading "Address" keeps that table in use: the rebuild must leave everything as it was.
+        Using other As New FirebirdSql.Data.FirebirdClient.FbConnection(oFbConnection.ConnectionString)
+            other.Open()
+            Dim reader = New FirebirdSql.Data.FirebirdClient.FbCommand("select * from ""Address""", other).ExecuteReader()
+            reader.Read()
+            CsvTests.AcceptModals(AddressOf RestartProgram)
+            Assert.Equal("3.2.2.4", CStr(Scalar("select APPVERSION from VERSION")).Trim())
+            Assert.Equal("2|3|1", CStr(Scalar("select (select count(*) from ""Address"") || '|' || (select count(*) from ""AddressGroup"") || '|' || count(*) from SETTING")))
+        End Using
+        System.IO.File.Delete("ENVELOPE_3224.FDB")
+        RestartProgram()
+        Assert.Equal("3.2.2.7", CStr(Scalar("select APPVERSION from VERSION")).Trim())
+        Assert.Equal("Avenue", CStr(Scalar("select STREET_TYPE from ""Address"" where ID = 1")).Trim())
+    End Sub
 End Class

@@ -198,6 +198,7 @@ Public Class DBVersion
                             dsCommand.UpdateCommand.ExecuteNonQuery()
                         Catch ex As Exception
                             MsgBox(line, MsgBoxStyle.Exclamation, ex.Message)
+                            Throw
                         End Try
                     End If
                 Next
@@ -254,7 +255,7 @@ Public Class DBVersion
                 ' This changes only the database default character set. Existing columns keep
                 ' theirs, which is why the tables are dropped and re-created: the new CHAR columns
                 ' declared without a character set then pick up UTF8.
-                query = "Update RDB$DATABASE set RDB$CHARACTER_SET_NAME = 'UTF8';" & vbCrLf
+                query = "ALTER DATABASE SET DEFAULT CHARACTER SET UTF8;" & vbCrLf
                 query += "DROP TABLE ""Address"";" & vbCrLf
                 query += "DROP TABLE ""AddressGroup"";" & vbCrLf
                 query += "DROP TABLE ""SETTING"";" & vbCrLf
@@ -296,29 +297,32 @@ Public Class DBVersion
                 dsCommand.Fill(oDSTable, "VERSION")
                 dsCommand.SelectCommand.Dispose()
 
-                ' The drop and create statements run one by one. A failure is shown and the next
-                ' statement still runs.
+                ' The drop and create statements run in one transaction. A failure rolls all of
+                ' them back and ends the upgrade through the outer Catch before any row is copied.
                 lines = query.Split(vbCrLf)
-                For Each line In lines
-                    If line.Trim.Length > 10 Then
-                        Try
-                            dsCommand.UpdateCommand = New FbCommand(line, oFbConnection)
+                Dim oTransaction As FbTransaction = oFbConnection.BeginTransaction()
+                Try
+                    For Each line In lines
+                        If line.Trim.Length > 10 Then
+                            dsCommand.UpdateCommand = New FbCommand(line, oFbConnection, oTransaction)
                             dsCommand.UpdateCommand.ExecuteNonQuery()
-                        Catch ex As Exception
-                            MsgBox(line & ex.Message, MsgBoxStyle.Exclamation, ex.Message)
-                        End Try
-                    End If
-                Next
+                        End If
+                    Next
+                    oTransaction.Commit()
+                Catch
+                    oTransaction.Rollback()
+                    Throw
+                End Try
 
                 Dim row As DataRow
 
                 dsCommand.InsertCommand = New FbCommand("insert into ""Address"" (""ID"",""GROUP_ID"",""ID_STATE"",""COMPANY"",""SALUTATION"",""NAME"",""SURNAME"",""HOUSE_NUMBER""," &
-                                                        """OFFICE_BOX_NUMBER"",""BUILDING"",""SUB_BUILDING"",""APARTMENT"",""FLOOR"",""STREET_NAME""," &
+                                                        """OFFICE_BOX_NUMBER"",""BUILDING"",""SUB_BUILDING"",""APARTMENT"",""FLOOR"",""STREET_NAME"",""STREET_TYPE""," &
                                                         """BUILDING_NUMBER"",""POSTAL_CODE"",""DEPENDENT_LOCALITY"",""DOUBLE_DEPENDENT_LOCALITY""," &
                                                         """LOCALITY"",""URBANISATION"",""STREET_NUMBER"",""STREET_DIRECTION"",""CIVIC_NUMBER"",""UNIT_NUMBER""," &
                                                         """PROVINCE_ABBREVIATION"",""PROVINCE"",""PRINT_COUNTRY"") values (" &
                                                         "@ID,@Group_ID,@ID_STATE,@COMPANY,@SALUTATION,@NAME,@SURNAME,@HOUSE_NUMBER,@OFFICE_BOX_NUMBER,@BUILDING," &
-                                                        "@SUB_BUILDING,@APARTMENT,@FLOOR,@STREET_NAME,@BUILDING_NUMBER,@POSTAL_CODE,@DEPENDENT_LOCALITY,@DOUBLE_DEPENDENT_LOCALITY," &
+                                                        "@SUB_BUILDING,@APARTMENT,@FLOOR,@STREET_NAME,@STREET_TYPE,@BUILDING_NUMBER,@POSTAL_CODE,@DEPENDENT_LOCALITY,@DOUBLE_DEPENDENT_LOCALITY," &
                                                         "@LOCALITY,@URBANISATION,@STREET_NUMBER,@STREET_DIRECTION,@CIVIC_NUMBER,@UNIT_NUMBER," &
                                                         "@PROVINCE_ABBREVIATION,@PROVINCE,@PRINT_COUNTRY)", oFbConnection)
 
