@@ -131,6 +131,7 @@ Public Class DBAddress
         dsCommand = New FbDataAdapter("select MAX(ID) from ""Address""", oFbConnection)
         myDataSet.Tables.Add("Address")
         dsCommand.Fill(myDataSet, "Address")
+        dsCommand.SelectCommand.Dispose()
         myDataRow = myDataSet.Tables(0).Select(Nothing, _
                               Nothing, DataViewRowState.CurrentRows)
 
@@ -176,7 +177,7 @@ Public Class DBAddress
             cmd.Parameters.AddWithValue("@PRINT_COUNTRY", IIf(PRINT_COUNTRY, "1", "0"))
             cmd.ExecuteNonQuery()
         Finally
-
+            cmd.Dispose()
         End Try
 
         ' The caller receives the ID the row was inserted with, so it can select or edit the new
@@ -324,11 +325,12 @@ Public Class DBAddressGroup
 		Dim myDataRow() As DataRow
 
 		' The next GROUP_ID is one more than the current maximum, or 1 when the table is empty and
-		' MAX returns NULL. MAX is taken over the stored text values, so the four-digit padding
-		' below keeps their order numeric.
-		dsCommand = New FbDataAdapter("select MAX(GROUP_ID) from ""AddressGroup""", oFbConnection)
+		' MAX returns NULL. MAX is taken over the stored text cast to a number, so "10000" counts
+		' above "9999" although it sorts below it as text.
+		dsCommand = New FbDataAdapter("select MAX(CAST(GROUP_ID AS INTEGER)) from ""AddressGroup""", oFbConnection)
 		myDataSet.Tables.Add("AddressGroup")
 		dsCommand.Fill(myDataSet, "AddressGroup")
+		dsCommand.SelectCommand.Dispose()
 		myDataRow = myDataSet.Tables(0).Select(Nothing,
 							  Nothing, DataViewRowState.CurrentRows)
 
@@ -348,7 +350,7 @@ Public Class DBAddressGroup
             cmd.Parameters.AddWithValue("@GroupName", GroupName)
             cmd.ExecuteNonQuery()
 		Finally
-
+			cmd.Dispose()
 		End Try
 
 		' The stored padded text is returned, for example "0007".

@@ -34,8 +34,8 @@ Public Class frmExport
         Dim sw As StreamWriter
         Dim radek_csv As String
         Dim codepage As String
-        delimiter = cbComma.Text.Trim
-        ' Trim turns a tab or space choice into an empty string, so it also falls back to a comma.
+        delimiter = cbComma.Text
+        ' Only an empty choice falls back to a comma; a tab or space is kept as the delimiter.
         If delimiter.Length < 1 Then
             delimiter = ","
         End If
@@ -53,30 +53,33 @@ Public Class frmExport
             ' Text not matching the three names exactly gives UTF-8 without a byte order mark.
             sw = New StreamWriter(SaveFileDialog1.FileName)
         End If
-        radek_csv = ""
-        oZaznamAdresy = New C_Address
-        ' Header names come from the keys of a fresh C_Address, while each row uses its own keys,
-        ' so both must list fields in the same order.
-        For Each adr In oZaznamAdresy.MemoryCollection
-            ' A delimiter inside a value becomes two spaces because fields are never quoted. Every
-            ' line ends with a trailing delimiter.
-            radek_csv = radek_csv & adr.key.ToString.Replace(delimiter, "  ") & delimiter
-        Next
-        sw.WriteLine(radek_csv)
-        radek_csv = ""
-        sw.WriteLine(radek_csv)
-        Dim row As DataGridViewRow
-        For Each row In DataGridView1.SelectedRows
-            oZaznamAdresy = TryCast(row.DataBoundItem, C_Address)
-            If Not oZaznamAdresy Is Nothing Then
-                radek_csv = ""
-                For Each FieldName In oZaznamAdresy.MemoryCollection
-                    radek_csv = radek_csv & oZaznamAdresy.Vlastnost(FieldName.Key).ToString.Replace(delimiter, "  ") & delimiter
-                Next
-            End If
+        Try
+            radek_csv = ""
+            oZaznamAdresy = New C_Address
+            ' Header names come from the keys of a fresh C_Address, while each row uses its own keys,
+            ' so both must list fields in the same order.
+            For Each adr In oZaznamAdresy.MemoryCollection
+                ' A delimiter inside a value becomes two spaces because fields are never quoted. Every
+                ' line ends with a trailing delimiter.
+                radek_csv = radek_csv & adr.key.ToString.Replace(delimiter, "  ") & delimiter
+            Next
             sw.WriteLine(radek_csv)
-        Next
-        sw.Close()
+            radek_csv = ""
+            sw.WriteLine(radek_csv)
+            Dim row As DataGridViewRow
+            For Each row In DataGridView1.SelectedRows
+                oZaznamAdresy = TryCast(row.DataBoundItem, C_Address)
+                If Not oZaznamAdresy Is Nothing Then
+                    radek_csv = ""
+                    For Each FieldName In oZaznamAdresy.MemoryCollection
+                        radek_csv = radek_csv & oZaznamAdresy.Vlastnost(FieldName.Key).ToString.Replace(delimiter, "  ") & delimiter
+                    Next
+                End If
+                sw.WriteLine(radek_csv)
+            Next
+        Finally
+            sw.Close()
+        End Try
     End Sub
 
 End Class

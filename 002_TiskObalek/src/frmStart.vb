@@ -20,9 +20,11 @@ Public Class frmStart
             Dim oReklama As New frmReklama
             oReklama.oApplication = oApplication
             oReklama.ShowDialog()
+            oReklama.Dispose()
         End If
 
         oForm.ShowDialog(Me)
+        oForm.Dispose()
     End Sub
 
     Private Sub btnLabels_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnLabels.Click
@@ -33,9 +35,11 @@ Public Class frmStart
             Dim oReklama As New frmReklama
             oReklama.oApplication = oApplication
             oReklama.ShowDialog()
+            oReklama.Dispose()
         End If
 
         oForm.ShowDialog(Me)
+        oForm.Dispose()
     End Sub
 
     ''' <summary>
@@ -53,6 +57,7 @@ Public Class frmStart
         Dim ofrmMessage As New Order.frmMessage()
         ofrmMessage.oApplication = oApplication
         ofrmMessage.ShowDialog()
+        ofrmMessage.Dispose()
         Me.WindowState = FormWindowState.Normal ' zaskroluje formular k hornimu okraji - protoze se hybe nahoru sipka
 
     End Sub
@@ -123,6 +128,7 @@ Public Class frmStart
         Dim ofrmSetting As New frmSetting
 
         ofrmSetting.ShowDialog(Me)
+        ofrmSetting.Dispose()
 
         Me.WindowState = FormWindowState.Normal ' zaskroluje formular k hornimu okraji - protoze se hybe nahoru sipka
     End Sub
