@@ -76,7 +76,8 @@ Public Class CsvTests
 
     <Fact>
     Public Sub ImportWindows1250WithoutHeaderTakesUnevenQuotedLines()
-        StartProgram("en-US")
+        ' Danish: a culture whose country is not in the list, so the rows get the US default.
+        StartProgram("da-DK")
         Dim group = New C_AddressGroupEng().GetAddressGroupAll()(1)
         Dim before = group.Cast(Of C_Address)().Select(Function(a) a.Address_ID).ToList()
         Dim file = Path.Combine(folder, "cp1250.csv")

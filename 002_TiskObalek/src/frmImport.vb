@@ -160,10 +160,10 @@ Partial Public Class frmImport
         Dim dt As DataTable
         Dim iRowCount As Integer
 
-        delimiter = cbComma.Text.Trim
+        delimiter = cbComma.Text
         Dim charDelimiter As Char
 
-        ' Only the first character of the trimmed text is used as the delimiter.
+        ' Only the first character of the text is used as the delimiter, so a space or tab stays one.
         charDelimiter = CChar(delimiter)
 
         dt = BuildDataTable(FileName, charDelimiter)
@@ -262,9 +262,9 @@ Partial Public Class frmImport
 
         'geo code current geo code ID
         oState = New C_StateEng
-        ' Every imported record gets the default state's ID.
+        ' Every imported record gets the default state's ID; the US one when the culture's country is not in the list.
         oSeznamStatu = oState.GetStateAll
-        sGeoID = oSeznamStatu.VychoziZeme.ID_STATE
+        sGeoID = If(oSeznamStatu.VychoziZeme, oSeznamStatu.ItemID("USA")).ID_STATE
 
         'naplneni sloupcu daty
         For Each selectedRow In DataGridView2.SelectedRows
