@@ -512,11 +512,8 @@ Public Class DBEnvelopes
                 oRow.Item("PageLeftMargin") = 0
             Next
             oDataSet.WriteXml(DBListEnvelopes_filename_old_mm)
-            oDataSet.Clear()
         Else
-            ' Clear, not RejectChanges: rows that ReadXml accepted would stay, and later calls would
-            ' read the inch file next to them.
-            oDataSet.Clear()
+            oDataSet.RejectChanges()
         End If
         Return True
     End Function
