@@ -264,14 +264,12 @@ Public Class EnvelopeTests
         Dim notImage As String = Path.Combine(StartProgram("en-US"), "notes.txt")
         File.WriteAllText(notImage, "no image")
         File.Delete(templatesFile)
-        Using owner As New Form, form As New frmObalky, timer As New Timer With {.Interval = 200}
+        Using owner As New Form, form As New frmObalky
             form.Show(owner)
             GetType(frmObalky).GetField("FileImage", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(form, notImage)
             ' Accepts the file dialog (it offers notImage) and then the message.
-            AddHandler timer.Tick, Sub() Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal)?.AcceptButton?.PerformClick()
-            timer.Start()
             form.TabControl1.SelectedTab = form.TabPage2
-            form.btnChooseFileImage.PerformClick()
+            CsvTests.AcceptModals(Sub() form.btnChooseFileImage.PerformClick())
             Assert.Equal(notImage, form.txtImagePath.Text)
         End Using
         File.Delete(templatesFile)

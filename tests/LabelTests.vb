@@ -141,7 +141,7 @@ Public Class LabelTests
         Dim folder As String = StartProgram("en-US")
         File.Delete(templatesFile)
         File.Delete(settingsFile)
-        Using owner As New Form, form As New frmLabels, timer As New Timer With {.Interval = 200}
+        Using owner As New Form, form As New frmLabels
             form.Show(owner)
             ' A click on the label grid's own surface, outside its buttons, opens nothing.
             GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form.LabelsSelection1, {EventArgs.Empty})
@@ -153,9 +153,7 @@ Public Class LabelTests
             Dim notes As String = Path.Combine(folder, "notes.txt")
             File.WriteAllText(notes, "no picture")
             GetType(frmLabels).GetField("FileImage", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(form, notes)
-            AddHandler timer.Tick, Sub() Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList().ForEach(Sub(f) If f.AcceptButton IsNot Nothing Then f.AcceptButton.PerformClick() Else f.Close())
-            timer.Start()
-            form.btnChooseFileImage.PerformClick()
+            CsvTests.AcceptModals(Sub() form.btnChooseFileImage.PerformClick())
             Assert.Equal(notes, form.txtImagePath.Text)
 
             ' A new template under a taken name can't be saved when the user leaves it: it stays selected and takes later edits.
@@ -163,7 +161,7 @@ Public Class LabelTests
             Dim templates = CType(form.cbTemplates.DataSource, C_SeznamPagesLabels)
             templates.Add(taken)
             form.cbTemplates.SelectedItem = taken
-            form.cbTemplates.SelectedItem = templates(0)
+            CsvTests.AcceptModals(Sub() form.cbTemplates.SelectedItem = templates(0))
             Assert.Same(taken, form.cbTemplates.SelectedItem)
             form.NudCountRows.Value = 5
             Assert.Equal(5, taken.RowsCount)
