@@ -4,9 +4,9 @@ Imports System.IO
 
 Public Class frmUninstallRespond
     Enum ExitCode
-        Cancel = &H0
-        UninstallOnly = &H1
-        UninstallSubmit = &H2
+        Cancel = 0
+        UninstallOnly = 1
+        UninstallSubmit = 2
     End Enum
     Public AppName As String
 
@@ -31,8 +31,7 @@ Public Class frmUninstallRespond
 
     Private Sub btnUninstallOnly_Click(sender As System.Object, e As System.EventArgs) Handles btnUninstallOnly.Click
         HttpSendInfo()
-        ' Same value as ExitCode.UninstallOnly.
-        System.Environment.ExitCode = 1
+        System.Environment.ExitCode = ExitCode.UninstallOnly
         Me.Close()
     End Sub
 
@@ -123,16 +122,15 @@ Public Class frmUninstallRespond
 
     Function URLEncode_Char(ByVal str As String, _
                             Optional ByVal UsePlusRatherThanHexForSpace As Boolean = True _
-                            ) As Object
+                            ) As String
 
         Dim TempAns As String = ""
-        Dim strasc As String = str
         Dim ch As Integer = If(str.Length = 2, Char.ConvertToUtf32(str, 0), AscW(str))
 
         ' Only unreserved characters pass through unchanged; every other ASCII character is
         ' percent-encoded.
         If unreserved.IndexOf(str, StringComparison.Ordinal) <> -1 Then
-            TempAns &= strasc
+            TempAns &= str
 
         ElseIf ch < 128 Then
 
