@@ -204,10 +204,7 @@ Public Class DBAddress
     ''' message and the returned DataSet holds an empty "Address" table.
     ''' </summary>
     Public Function GetAddressAll() As DataSet
-        Dim oData As DataSet
-        oData = FillData("GetAddressAll")
-        oData = oData
-        Return oData
+        Return FillData("GetAddressAll")
 
     End Function
 
@@ -217,11 +214,7 @@ Public Class DBAddress
     ''' </summary>
     Public Function GetAddressByGroup_ID(ByVal GROUP_ID As String) As DataSet
 
-        Dim oData As DataSet
-
-        oData = FillData("GetAddressByGROUP_ID", "GROUP_ID", GROUP_ID)
-        oData = oData
-        Return oData
+        Return FillData("GetAddressByGROUP_ID", "GROUP_ID", GROUP_ID)
 
     End Function
 
@@ -376,10 +369,7 @@ Public Class DBAddressGroup
     ''' returned DataSet holds an empty "AddressGroup" table.
     ''' </summary>
     Public Function GetAddressGroupAll() As DataSet
-        Dim oData As DataSet
-        oData = FillData("GetAddressGroupAll")
-        oData = oData
-        Return oData
+        Return FillData("GetAddressGroupAll")
 
     End Function
     Private Function FillData(ByVal cmdText As String, Optional ByVal paramName As String = "", Optional ByVal paramValue As String = "") As DataSet
