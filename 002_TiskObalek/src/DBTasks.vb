@@ -328,9 +328,9 @@ Public Class DBAddressGroup
 							  Nothing, DataViewRowState.CurrentRows)
 
 		Dim dRow As DataRow
-        Dim Platba_ID As Long
+        Dim Group_ID As Long
         For Each dRow In myDataRow
-            If dRow(0) Is DBNull.Value Then Platba_ID = 1 Else Platba_ID = CInt(dRow(0)) + 1
+            If dRow(0) Is DBNull.Value Then Group_ID = 1 Else Group_ID = CInt(dRow(0)) + 1
 		Next
 
 		Try
@@ -339,7 +339,7 @@ Public Class DBAddressGroup
 			cmd.CommandText = "insert into ""AddressGroup"" (""GROUP_ID"",""GroupName"") values (@GROUP_ID,@GroupName)"
             ' The ID is stored as zero-padded text, so 7 is stored as "0007". Numbers above 9999
             ' come out longer than four digits.
-            cmd.Parameters.AddWithValue("@GROUP_ID", Platba_ID.ToString.PadLeft(4, "0"c))
+            cmd.Parameters.AddWithValue("@GROUP_ID", Group_ID.ToString.PadLeft(4, "0"c))
             cmd.Parameters.AddWithValue("@GroupName", GroupName)
             cmd.ExecuteNonQuery()
 		Finally
@@ -347,7 +347,7 @@ Public Class DBAddressGroup
 		End Try
 
 		' The stored padded text is returned, for example "0007".
-		Return Platba_ID.ToString.PadLeft(4, "0"c)
+		Return Group_ID.ToString.PadLeft(4, "0"c)
 
 
 	End Function
