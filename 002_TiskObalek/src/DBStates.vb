@@ -61,7 +61,6 @@ Public Class DBStates
                             ) As Boolean
 
         Dim oCommand As New FbCommand
-        Dim oDataSet As New DataSet
         Try
             oCommand.Connection = oFbConnection
             oCommand.CommandText = _
