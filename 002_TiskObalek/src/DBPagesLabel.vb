@@ -199,7 +199,6 @@ Public Class DBPagesLabel
 
         Dim prepocet As DataSet = New DataSet()
         Dim oDataSetDataTableMM As DataTable = New DataTable
-        Dim oDataSetDataTableInch As DataTable = New DataTable
 
         prepocet.ReadXml(DBListPagesLabels_filename_old_mm)
 
