@@ -471,7 +471,6 @@ Public Class DBEnvelopes
         ' alone.
         Dim oDataSet As New DataSet
         Dim oTable As New System.Data.DataTable
-        Dim pom_oTable As New System.Data.DataTable
         oDataSet.ReadXml(DBListEnvelopes_filename_old_mm)
         oTable = oDataSet.Tables("Envelopes")
         For Each oRow As DataRow In oTable.Rows
