@@ -142,7 +142,6 @@ Public Class clsCfgLabels
         Dim Nastaveni As DataTable
         Dim NastaveniSet As New DataSet
         Dim FI As FileInfo
-        Dim fc As New System.Drawing.FontConverter()
 
 
         If Len(Trim(ConfigFile)) = 0 Then
