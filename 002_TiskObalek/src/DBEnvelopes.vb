@@ -1,6 +1,4 @@
 Imports System.IO
-Imports System.Xml
-Imports System.Runtime.Serialization.Formatters
 Imports System.Runtime.Serialization.Formatters.Binary
 
 
