@@ -1,4 +1,3 @@
-Imports System.Data.OleDb
 ''' <summary>
 ''' Keeps label page layouts in an XML file beside the executable. Each public method reads that
 ''' file into the shared DataSet, changes the PagesLabels table and writes the whole file back.
