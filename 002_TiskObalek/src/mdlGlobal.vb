@@ -1,5 +1,4 @@
 Imports MimeTra
-Imports Order
 Imports FirebirdSql.Data.FirebirdClient
 Imports System.Reflection
 Imports System.Threading
