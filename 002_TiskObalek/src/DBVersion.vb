@@ -446,7 +446,7 @@ Public Class DBVersion
             dsCommand.Fill(oDefaultDataSet, "Version")
             ' Rows(0) throws on an empty VERSION table, which skips the seeding through the outer
             ' Catch. ToString turns a NULL STATUS into "", so a NULL never matches "init".
-            Dim Status As String = Trim(oDefaultDataSet.Tables("Version").Rows(0).Item("STATUS").ToString.Trim)
+            Dim Status As String = oDefaultDataSet.Tables("Version").Rows(0).Item("STATUS").ToString.Trim
             If Status = "init" Then
                 ' Only the exact culture name cs-CZ gets Czech group names. Every other culture
                 ' gets English ones.
