@@ -3,13 +3,13 @@ Public Class C_AddressGroupEng
     '   Nacítaní všech dat do objektu
     '------------------------------------------------------------------------------------------------------------------
     Public Function GetAddressGroupAll() As C_SeznamAddressGroup
-        Dim x As DBAddressGroup = New DBAddressGroup                    'pristup do DB
+        Dim Provider As DBAddressGroup = New DBAddressGroup             'pristup do DB
         Dim oDS As DataSet
         Dim oSeznam As C_SeznamAddressGroup = Nothing
         Dim oRow As DataRow()
         Dim onerow As DataRow
 
-        oDS = x.GetAddressGroupAll()                     'vytvoreni instance objektu(vytvoreni zaznamu)
+        oDS = Provider.GetAddressGroupAll()                     'vytvoreni instance objektu(vytvoreni zaznamu)
         ' When the data layer returns no DataSet, a message is shown and the function returns
         ' Nothing, so callers must check the result.
         If oDS Is Nothing Then
@@ -22,8 +22,8 @@ Public Class C_AddressGroupEng
         ' skipped, and an empty table gives an empty list.
         oRow = oDS.Tables("AddressGroup").Select(Nothing, Nothing, DataViewRowState.CurrentRows)
         For Each onerow In oRow
-            Dim oAddress As New C_AddressGroup
-            With oAddress
+            Dim oAddressGroup As New C_AddressGroup
+            With oAddressGroup
                 .AddressGroup_ID = Trim(onerow("Group_ID"))
                 Try
                     ' A NULL name becomes an empty string. Any other error reading the column is
@@ -33,7 +33,7 @@ Public Class C_AddressGroupEng
                 End Try
                 ' The group's addresses are loaded through C_AddressEng before the group is
                 ' flagged and added to the list.
-                AddressToGroup(oAddress)
+                AddressToGroup(oAddressGroup)
                 ' IsNew is cleared before the group is added, so Add does not raise
                 ' RecordsCountChanged once for every row loaded from the database.
                 .IsNew = False
@@ -42,14 +42,14 @@ Public Class C_AddressGroupEng
                 ' alone.
                 .Parent = oSeznam
             End With
-            oSeznam.Add(oAddress)
-            oAddress = Nothing
+            oSeznam.Add(oAddressGroup)
+            oAddressGroup = Nothing
         Next onerow
         Return oSeznam
     End Function
     Private Sub AddressToGroup(ByRef GROUP As C_AddressGroup)
-        Dim x As New C_AddressEng
-        x.GetAddressByGROUP(GROUP)
+        Dim oAddressEng As New C_AddressEng
+        oAddressEng.GetAddressByGROUP(GROUP)
     End Sub
 
 End Class
