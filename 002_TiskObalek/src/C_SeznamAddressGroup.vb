@@ -35,9 +35,9 @@ Public Class C_SeznamAddressGroup
     ''' throws, the list stays unchanged.
     ''' </summary>
     Public Sub Remove(ByRef oTemp As C_AddressGroup)
-        Dim x As New DBAddressGroup
+        Dim Provider As New DBAddressGroup
         'Smazani zaznamu z DB
-        x.Delete(oTemp.AddressGroup_ID)
+        Provider.Delete(oTemp.AddressGroup_ID)
         RemoveAt(List.IndexOf(oTemp))
         RaiseEvent RecordsCountChanged()
     End Sub
