@@ -233,22 +233,22 @@ Public Class C_AddressGroup
         End Get
     End Property
 
-    Public Sub AddIndex(ByVal property1 As PropertyDescriptor) Implements IBindingList.AddIndex
+    Public Sub AddIndex(ByVal [property] As PropertyDescriptor) Implements IBindingList.AddIndex
 
     End Sub
 
-    Public Sub ApplySort(ByVal property1 As PropertyDescriptor, _
-    ByVal direction1 As ListSortDirection) _
+    Public Sub ApplySort(ByVal [property] As PropertyDescriptor, _
+    ByVal direction As ListSortDirection) _
     Implements IBindingList.ApplySort
 
     End Sub
 
-    Public Function Find(ByVal property1 As PropertyDescriptor, _
+    Public Function Find(ByVal [property] As PropertyDescriptor, _
     ByVal key As Object) As Integer Implements IBindingList.Find
 
     End Function
 
-    Public Sub RemoveIndex(ByVal property1 As PropertyDescriptor) _
+    Public Sub RemoveIndex(ByVal [property] As PropertyDescriptor) _
     Implements IBindingList.RemoveIndex
 
     End Sub
