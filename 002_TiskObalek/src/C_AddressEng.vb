@@ -19,7 +19,6 @@ Public Class C_AddressEng
             DR = DT.Select(Nothing, Nothing, DataViewRowState.CurrentRows)
             Dim Address As C_Address
             For Each Radek As DataRow In DR
-                Address = New C_Address
                 Address = Vrat_objekt(Radek)
                 With Address
                     .IsNew = False
@@ -56,7 +55,6 @@ Public Class C_AddressEng
 
             Dim Address As C_Address
             For Each Radek As DataRow In DR
-                Address = New C_Address
                 Address = Vrat_objekt(Radek)
                 With Address
                     .IsNew = False
