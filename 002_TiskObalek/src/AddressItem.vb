@@ -64,9 +64,7 @@ Public Class AddressItem
 
         Dim comboboxitemstring As String = ""
 
-        Dim TextOptions As String = textstring
-        Dim OptionsList() As String = TextOptions.Split("|")
-        Dim vIndex As Object = 0
+        Dim OptionsList() As String = textstring.Split("|")
         Dim vCurrentComboText As String = ComboBox1.Text
         Dim dRow As System.Data.DataRow
 
@@ -102,8 +100,6 @@ Public Class AddressItem
             dRow("description") = comboboxitemstring
 
             oOptions_dataset.Tables("OPTIONS").Rows.Add(dRow)
-
-            vIndex += 1
         Next
 
         ComboBox1.DataSource = oOptions_dataset.Tables("OPTIONS")
