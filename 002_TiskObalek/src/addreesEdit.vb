@@ -206,8 +206,7 @@ Public Class addreesEdit
     ''' must not be Nothing.
     ''' </summary>
     Private Function NazevAdresy(ByRef oAdresa As C_Address) As String
-        Dim ret As String = IIf(oAdresa.COMPANY.Length > 0, oAdresa.COMPANY + "... " + oAdresa.SURNAME, oAdresa.SURNAME + " " + oAdresa.NAME)
-        Return ret
+        Return IIf(oAdresa.COMPANY.Length > 0, oAdresa.COMPANY + "... " + oAdresa.SURNAME, oAdresa.SURNAME + " " + oAdresa.NAME)
     End Function
     ''' <summary>
     ''' Returns Nothing when nothing is selected or a folder is selected. A folder has no Parent, so
