@@ -45,27 +45,27 @@ Public Class frmAddressMove
     Private Sub btnLeftToRight_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnLeftToRight.Click
         Dim oDbAdress As New DBAddress
         Dim oOldAdress As C_Address = AddreesEdit1.SelectedAddress
-        Dim oNewAdress As C_AddressGroup = AddreesEdit2.SelectedFolder
+        Dim oNewFolder As C_AddressGroup = AddreesEdit2.SelectedFolder
         Dim oOldFolder As C_AddressGroup = oOldAdress.Parent
 
         ' The database is changed first, and then both views get the same move so they stay in
         ' step with it.
-        oDbAdress.ZmenaSkupiny(oOldAdress.Address_ID, oNewAdress.AddressGroup_ID)
+        oDbAdress.ZmenaSkupiny(oOldAdress.Address_ID, oNewFolder.AddressGroup_ID)
 
-        AddreesEdit1.PresunAdresuDoSlozky(oOldAdress.Address_ID, oOldFolder.AddressGroup_ID, oNewAdress.AddressGroup_ID)
-        AddreesEdit2.PresunAdresuDoSlozky(oOldAdress.Address_ID, oOldFolder.AddressGroup_ID, oNewAdress.AddressGroup_ID)
+        AddreesEdit1.PresunAdresuDoSlozky(oOldAdress.Address_ID, oOldFolder.AddressGroup_ID, oNewFolder.AddressGroup_ID)
+        AddreesEdit2.PresunAdresuDoSlozky(oOldAdress.Address_ID, oOldFolder.AddressGroup_ID, oNewFolder.AddressGroup_ID)
     End Sub
 
     Private Sub btnRigtToLeft_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnRigtToLeft.Click
         Dim oDbAdress As New DBAddress
         Dim oOldAdress As C_Address = AddreesEdit2.SelectedAddress
-        Dim oNewAdress As C_AddressGroup = AddreesEdit1.SelectedFolder
+        Dim oNewFolder As C_AddressGroup = AddreesEdit1.SelectedFolder
         Dim oOldFolder As C_AddressGroup = oOldAdress.Parent
 
         ' Same order as the left-to-right move: database first, then both views.
-        oDbAdress.ZmenaSkupiny(oOldAdress.Address_ID, oNewAdress.AddressGroup_ID)
+        oDbAdress.ZmenaSkupiny(oOldAdress.Address_ID, oNewFolder.AddressGroup_ID)
 
-        AddreesEdit1.PresunAdresuDoSlozky(oOldAdress.Address_ID, oOldFolder.AddressGroup_ID, oNewAdress.AddressGroup_ID)
-        AddreesEdit2.PresunAdresuDoSlozky(oOldAdress.Address_ID, oOldFolder.AddressGroup_ID, oNewAdress.AddressGroup_ID)
+        AddreesEdit1.PresunAdresuDoSlozky(oOldAdress.Address_ID, oOldFolder.AddressGroup_ID, oNewFolder.AddressGroup_ID)
+        AddreesEdit2.PresunAdresuDoSlozky(oOldAdress.Address_ID, oOldFolder.AddressGroup_ID, oNewFolder.AddressGroup_ID)
     End Sub
 End Class
