@@ -58,9 +58,9 @@ Public Class frmAddressSearch
    Private Sub btnSelect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelect.Click
       ' Current throws when the filtered list is empty, so the catch leaves SelectedAddress as
       ' Nothing.
-      Dim oTmpAddress As BindingManagerBase = Me.DataGridView1.BindingContext.Item(Me.DataGridView1.DataSource, Me.DataGridView1.DataMember)
+      Dim oBindingManager As BindingManagerBase = Me.DataGridView1.BindingContext.Item(Me.DataGridView1.DataSource, Me.DataGridView1.DataMember)
       Try
-         Me.SelectedAddress = DirectCast(oTmpAddress.Current, C_Address)
+         Me.SelectedAddress = DirectCast(oBindingManager.Current, C_Address)
       Catch ex As Exception
          Me.SelectedAddress = Nothing
       End Try
