@@ -183,7 +183,7 @@ Partial Public Class frmImport
         Dim iIndex As Integer = 0
         Dim oRow As DataRow
         Dim oNewRow As DataRow
-        Dim arrFieldCount As String()
+        Dim arrFieldParts As String()
         Dim tx, tx2 As TextBox
         Dim ctrl As Control
 
@@ -201,12 +201,12 @@ Partial Public Class frmImport
 
         'vytvoreni pole contained pozic sloupcu
         For Each tx2 In oControlsField
-            arrFieldCount = tx2.Text.Split(";"c)
+            arrFieldParts = tx2.Text.Split(";"c)
             Try
                 ' The text has the form "FieldN;sample", so only the part before the semicolon is
                 ' parsed. An unassigned field has empty text, the conversion fails, and 1000 marks
                 ' it as unmapped.
-                iField(iIndex) = CType(arrFieldCount(0).Replace("Field", ""), Integer)
+                iField(iIndex) = CType(arrFieldParts(0).Replace("Field", ""), Integer)
             Catch pexc As Exception
                 iField(iIndex) = 1000
             End Try
@@ -250,7 +250,7 @@ Partial Public Class frmImport
         Dim oControl As TextBox
         Dim MyDbAddress As New DBAddress
         Dim oSeznamStatu As C_SeznamStatu
-        Dim oState As C_StateEng
+        Dim oStateEng As C_StateEng
         Dim selectedRow As DataGridViewRow
         Dim iIndex As Integer = 0
 
@@ -261,9 +261,9 @@ Partial Public Class frmImport
         Next
 
         'geo code current geo code ID
-        oState = New C_StateEng
+        oStateEng = New C_StateEng
         ' Every imported record gets the default state's ID; the US one when the culture's country is not in the list.
-        oSeznamStatu = oState.GetStateAll
+        oSeznamStatu = oStateEng.GetStateAll
         sGeoID = If(oSeznamStatu.VychoziZeme, oSeznamStatu.ItemID("USA")).ID_STATE
 
         'naplneni sloupcu daty
