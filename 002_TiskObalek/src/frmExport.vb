@@ -1,6 +1,5 @@
 Imports System.Text
 Imports System.IO
-Imports Order
 
 
 Public Class frmExport
@@ -61,7 +60,7 @@ Public Class frmExport
             For Each adr In oZaznamAdresy.MemoryCollection
                 ' A delimiter inside a value becomes two spaces because fields are never quoted. Every
                 ' line ends with a trailing delimiter.
-                radek_csv = radek_csv & adr.key.ToString.Replace(delimiter, "  ") & delimiter
+                radek_csv = radek_csv & adr.key.Replace(delimiter, "  ") & delimiter
             Next
             sw.WriteLine(radek_csv)
             radek_csv = ""
@@ -72,7 +71,7 @@ Public Class frmExport
                 If Not oZaznamAdresy Is Nothing Then
                     radek_csv = ""
                     For Each FieldName In oZaznamAdresy.MemoryCollection
-                        radek_csv = radek_csv & oZaznamAdresy.Vlastnost(FieldName.Key).ToString.Replace(delimiter, "  ") & delimiter
+                        radek_csv = radek_csv & oZaznamAdresy.Vlastnost(FieldName.Key).Replace(delimiter, "  ") & delimiter
                     Next
                 End If
                 sw.WriteLine(radek_csv)
