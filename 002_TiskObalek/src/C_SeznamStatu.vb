@@ -497,19 +497,19 @@ Public Class C_SeznamStatu
 #Region "Methods"
 
     ' Add a new State to the Collection.
-    Public Overloads Sub Add(ByVal oPage As C_state)
+    Public Overloads Sub Add(ByVal oState As C_state)
         ' An existing Parent is kept, so a state already owned by another list is added here
         ' without being re-parented. Add does not check IDs. Call IsUnique first if duplicate
         ' codes must be kept out, because ItemID only ever returns the first of equal codes.
-        If oPage.Parent Is Nothing Then oPage.Parent = Me
+        If oState.Parent Is Nothing Then oState.Parent = Me
         ' Both paths insert the item and raise ListChanged through OnInsertComplete. Only a state
         ' flagged IsNew also raises RecordsCountChanged, so adding states that are not new leaves
         ' that event silent.
-        If oPage.IsNew Then
-            List.Add(oPage)
+        If oState.IsNew Then
+            List.Add(oState)
             RaiseEvent RecordsCountChanged()
         Else
-            List.Add(oPage)
+            List.Add(oState)
         End If
     End Sub
 
@@ -528,12 +528,12 @@ Public Class C_SeznamStatu
 
     ' Remove a State from the Collection.
     Public Overloads Sub Remove(ByRef oTemp As C_state)
-        Dim aField As New DBStates()
+        Dim dbo As New DBStates()
 
         ' The database delete runs before the item leaves the list. If oTemp is not in this
         ' collection, IndexOf gives -1 and RemoveAt throws ArgumentOutOfRangeException. Delete has
         ' already been called by then, and nothing here undoes what it did.
-        aField.Delete(oTemp.ID_STATE)
+        dbo.Delete(oTemp.ID_STATE)
 
         ' Me.RemoveAt is the CollectionBase method, not the index overload above, so a bad index
         ' throws rather than showing a message box. On success, OnRemoveComplete raises
