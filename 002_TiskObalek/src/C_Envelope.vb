@@ -78,7 +78,7 @@ Public Class C_Envelope
             If mvarParent Is Nothing Then
                 mvarParent = value
             Else
-                Err.Raise(-2147189360, , "Parent property is read-only")
+                Err.Raise(vbObjectError + 32144, , "Parent property is read-only")
             End If
         End Set
     End Property
@@ -361,14 +361,14 @@ Public Class C_Envelope
     '-------------------------------------------------------------------------------------------------------------------------
     '<EhHeader>
     Public Function Update() As Boolean
-        Dim x As New DBEnvelopes
+        Dim dbo As New DBEnvelopes
         Dim bOk As Boolean = False
 
         If IsEdit Then
             Try
                 ' The current values are saved as they stand; IsEdit is cleared only when the
                 ' update reports success.
-                If x.UpdatePage(Page_ID, PageSizeWidth, PageSizeHeight, PageLeftMargin, Receiver, Sender, PrintSender, Sender_Left, Sender_Top, Receiver_Left, Receiver_Top, Rotate, Sender_Font, Receiver_Font, PrintImage, ImageLogoTop, ImageLogoLeft, ImageLogoHeight, ImageLogoWidth) = False Then
+                If dbo.UpdatePage(Page_ID, PageSizeWidth, PageSizeHeight, PageLeftMargin, Receiver, Sender, PrintSender, Sender_Left, Sender_Top, Receiver_Left, Receiver_Top, Rotate, Sender_Font, Receiver_Font, PrintImage, ImageLogoTop, ImageLogoLeft, ImageLogoHeight, ImageLogoWidth) = False Then
                     MsgBox("Změna údajů se nezdařila.", MsgBoxStyle.Exclamation, "Chyba aplikace !")
                 Else
                     IsEdit = False
@@ -384,7 +384,7 @@ Public Class C_Envelope
             '   Overeni duplicity zaznamu
             If Parent.IsUnique(Me) Then
                 Try
-                    If x.InsertPage(Page_ID, PageSizeWidth, PageSizeHeight, PageLeftMargin, Receiver, Sender, PrintSender, Sender_Left, Sender_Top, Receiver_Left, Receiver_Top, Rotate, Sender_Font, Receiver_Font, PrintImage, ImageLogoTop, ImageLogoLeft, ImageLogoHeight, ImageLogoWidth) = False Then
+                    If dbo.InsertPage(Page_ID, PageSizeWidth, PageSizeHeight, PageLeftMargin, Receiver, Sender, PrintSender, Sender_Left, Sender_Top, Receiver_Left, Receiver_Top, Rotate, Sender_Font, Receiver_Font, PrintImage, ImageLogoTop, ImageLogoLeft, ImageLogoHeight, ImageLogoWidth) = False Then
                         MsgBox("Změna údajů se nezdařila.", MsgBoxStyle.Exclamation, "Chyba aplikace !")
                     Else
                         IsNew = False
@@ -402,7 +402,7 @@ Public Class C_Envelope
 
         If IsDeleted Then
             Try
-                If x.DeletePage(Page_ID) = False Then
+                If dbo.DeletePage(Page_ID) = False Then
                     MsgBox("Změna údajů se nezdařila.", MsgBoxStyle.Exclamation, "Chyba aplikace !")
                 Else
                     ' The object leaves the list only after the database delete succeeds, so a
