@@ -51,7 +51,6 @@ Public Class C_StateEng
         Dim mP_State As C_state = Nothing
         Dim dbo As DBStates = New DBStates
         Dim data As DataSet
-        Dim result As C_state = Nothing
 
         data = dbo.GetSTATESBy_ID(ID_STATE)
         If data Is Nothing Then
@@ -71,11 +70,9 @@ Public Class C_StateEng
                     .Parent = GetStateAll()
                 End With
             Next
-
-            result = mP_State
         End If
 
-        Return result
+        Return mP_State
 
     End Function
 
@@ -145,26 +142,21 @@ Public Class C_StateEng
         ' '[', which NepovinnePolozky needs. Only the last problem found is returned. For "[a[b]]"
         ' that is the message about a right bracket after a right bracket.
         If text.Length > 0 Then
-            Dim pocitadloLevych As Object = 0
-            Dim pocitadloPravych As Object = 0
-            Dim pocitadlo As Object = 0
-            Dim pozice1 As Object = -1
-            Dim pozice2 As Object = -1
-            Dim solved As Boolean = False
+            Dim bracketOpen As Boolean = False
 
 
             For i = 0 To text.Length - 1
                 If text.Substring(i, 1) = "[" Or text.Substring(i, 1) = "]" Then
                     If text.Substring(i, 1) = "[" Then
-                        If solved Then
+                        If bracketOpen Then
                             result = "Nalezena leva zavorka po levé !!!"
                         Else
-                            solved = True
+                            bracketOpen = True
                         End If
                     End If
                     If text.Substring(i, 1) = "]" Then
-                        If solved Then
-                            solved = False
+                        If bracketOpen Then
+                            bracketOpen = False
                         Else
                             result = "Nalezena Pravá závorka po pravé !!!"
                         End If
@@ -172,7 +164,7 @@ Public Class C_StateEng
                 End If
             Next
 
-            If solved Then result = "Poslední nalezena levá !!!"
+            If bracketOpen Then result = "Poslední nalezena levá !!!"
         End If
         Return result
     End Function
