@@ -1,7 +1,5 @@
 Option Explicit On
 Imports System.Drawing.Printing
-Imports System.Drawing.Text
-Imports Order
 ''' <summary>
 ''' Prints one envelope per printed page. The address counter lives on the instance between
 ''' PrintPage calls, so use one instance per print job.
@@ -241,10 +239,8 @@ Public Class C_ReportObalky
     Public Sub PrintSender(ByRef e As PrintPageEventArgs)
         mKursor.X = LeftMarginSender
         mKursor.Y = TopMarginSender
-        Dim texttiskni As String
 
-        texttiskni = mvarSender
-        e.Graphics.DrawString(texttiskni, FontSender, Brushes.Black, _
+        e.Graphics.DrawString(mvarSender, FontSender, Brushes.Black, _
         mKursor.X, mKursor.Y)
 
     End Sub
@@ -256,9 +252,7 @@ Public Class C_ReportObalky
     Public Sub PrintReceiver(ByRef e As PrintPageEventArgs)
         mKursor.X = LeftMarginReciever
         mKursor.Y = TopMarginReciever
-        Dim texttiskni As String
-        texttiskni = mvarReciever.Text
-        e.Graphics.DrawString(texttiskni, FontReciever, Brushes.Black, _
+        e.Graphics.DrawString(mvarReciever.Text, FontReciever, Brushes.Black, _
         mKursor.X, mKursor.Y)
 
     End Sub
