@@ -136,7 +136,7 @@ Public Class frmObalky
 
             'Create Papersize
             oVlastniFormat.PaperName = Me.cbEnvelopes.Text
-            oVlastniFormat.RawKind = 0 'Custom
+            oVlastniFormat.RawKind = PaperKind.Custom
             ' PaperSize takes Integer hundredths of an inch, the same unit as Value_Inch_x_100.
             ' The Double is rounded to the nearest hundredth.
             oVlastniFormat.Width = ControlSirka_printer.Value_Inch_x_100
@@ -295,7 +295,7 @@ Public Class frmObalky
 
             'Create Papersize
             oVlastniFormat.PaperName = Me.cbEnvelopes.Text
-            oVlastniFormat.RawKind = 0 'Custom
+            oVlastniFormat.RawKind = PaperKind.Custom
             oVlastniFormat.Width = ControlSirka_printer.Value_Inch_x_100
             oVlastniFormat.Height = ControlVyska_printer.Value_Inch_x_100
 
@@ -524,9 +524,8 @@ Public Class frmObalky
     Private Sub btnSaveSettings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveSettings.Click
 
         'save last envelope
-        Dim tmpEnvelope As New C_Envelope
-        ' The new instance is replaced at once by the selected item, so tmpEnvelope is Nothing
-        ' when nothing is selected.
+        Dim tmpEnvelope As C_Envelope
+        ' tmpEnvelope is Nothing when nothing is selected.
         tmpEnvelope = cbEnvelopes.SelectedItem
 
         If Not tmpEnvelope Is Nothing Then
