@@ -25,7 +25,7 @@ Public Class frmLabels
         AddHandler report.PrintPage, New System.Drawing.Printing.PrintPageEventHandler(AddressOf report_PrintPage)
         AddHandler report.BeginPrint, New System.Drawing.Printing.PrintEventHandler(AddressOf report_BeginPrint)
 
-        Dim PagesLableddEng As New C_PageLabelsEng
+        Dim oPageLabelsEng As New C_PageLabelsEng
 
         ' Lengths are always kept as hundredths of an inch (Value_Inch_x_100). Only the unit and
         ' decimal places shown to the user change here.
@@ -49,7 +49,7 @@ Public Class frmLabels
 
         ' This list replaces the designer's binding source as the combo's data source. Templates
         ' are added to and removed from this same object later.
-        oSeznamSablon = PagesLableddEng.GetPagesLabelsAll : cbTemplates.DataSource = oSeznamSablon
+        oSeznamSablon = oPageLabelsEng.GetPagesLabelsAll : cbTemplates.DataSource = oSeznamSablon
 
         o_setting.Load(Application.StartupPath & "/labelsCFG.xml")
 
