@@ -198,8 +198,8 @@ Public Class frmLabels
 
             objPreview.WindowState = FormWindowState.Maximized
 
-            ' Cast the control to form. You may need to add reference to system.drawing first.
-            Dim MyPrintFrm As System.Windows.Forms.Form = CType(objPreview.FindForm, Form)
+            ' The preview dialog is itself a Form, so FindForm returns the dialog.
+            Dim MyPrintFrm As System.Windows.Forms.Form = objPreview.FindForm
             ' allow to change things like form text
             MyPrintFrm.Text = My.Resources.texty.print_labels_preview_befor_printing
             MyPrintFrm.Icon = Me.Icon
