@@ -530,7 +530,6 @@ Public Class frmLabels
     End Sub
 
     Private Sub btnImageToLabels_Click(sender As System.Object, e As System.EventArgs) Handles btnImageToLabels.Click
-        Dim PicBoxImage As PictureBox = Me.PicBoxImage
         If PicBoxImage.Image Is Nothing Then Return
 
         Dim Label As New C_ImageLabel
