@@ -305,7 +305,7 @@ Public Class frmLabels
     ''' values into labelsCFG.xml next to the executable.
     ''' </summary>
     Private Sub SaveSettings()
-        Dim tmpSablona As New C_PageLabels
+        Dim tmpSablona As C_PageLabels
         tmpSablona = cbTemplates.SelectedItem
         FormToTemlate(tmpSablona)
         oSeznamSablon.Update()
