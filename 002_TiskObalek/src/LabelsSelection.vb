@@ -146,14 +146,12 @@ Public Class LabelsSelection
     ''' Returns True if any label on any page has content, and False when the list is empty.
     ''' </summary>
     Function PripravenKTisku() As Boolean
-        Dim iPripraveno As Boolean = False
         For Each prvek In oListOfTisknutyPrvek
             If prvek IsNot Nothing Then
-                iPripraveno = True
-                Return iPripraveno
+                Return True
             End If
         Next
-        Return iPripraveno
+        Return False
     End Function
 
     ''' <summary>
