@@ -143,10 +143,8 @@ Public Class C_ReportLabels
         mKursor.Y = TopMargin + mvarVerticalDistanc * (poradiVert - 1)
         ' A Nothing item leaves the cell blank.
         If Not Tisknuty_objekt Is Nothing Then
-            Dim type As Type
-            type = Tisknuty_objekt.GetType
             ' Matches the exact runtime type, so an object of a derived class prints nothing.
-            Select Case type
+            Select Case Tisknuty_objekt.GetType
 
                 Case GetType(C_ImageLabel)
 
