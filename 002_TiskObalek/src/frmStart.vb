@@ -1,4 +1,3 @@
-Imports System.Windows.Forms.TextBox
 Imports MimeTra
 Imports Order
 
