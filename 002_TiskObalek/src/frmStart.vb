@@ -1,5 +1,4 @@
 Imports MimeTra
-Imports Order
 
 Public Class frmStart
 
