@@ -52,8 +52,6 @@ Public Class LabelsSelection
             Dim iSirkaButtonu As Integer = ((gbSelection.Width - 10) / _StrankaEtiket.ColumnsCount) - ((gbSelection.Width - 10) / _StrankaEtiket.ColumnsCount) / 10
             For iRadek = 1 To _StrankaEtiket.RowsCount
                 For iSl = 1 To _StrankaEtiket.ColumnsCount
-                    Dim iIndexButtonu As Short = ((iRadek - 1) * StrankaEtiket.ColumnsCount + iSl)
-
                     oListOfButtons.Add(New Button)
                     With oListOfButtons(oListOfButtons.Count - 1)
                         .Size = New Size(iSirkaButtonu, iVyskaButtonu)
