@@ -52,8 +52,6 @@ Public Class LabelsSelection
             Dim iSirkaButtonu As Integer = ((gbSelection.Width - 10) / _StrankaEtiket.ColumnsCount) - ((gbSelection.Width - 10) / _StrankaEtiket.ColumnsCount) / 10
             For iRadek = 1 To _StrankaEtiket.RowsCount
                 For iSl = 1 To _StrankaEtiket.ColumnsCount
-                    Dim iIndexButtonu As Short = ((iRadek - 1) * StrankaEtiket.ColumnsCount + iSl)
-
                     oListOfButtons.Add(New Button)
                     With oListOfButtons(oListOfButtons.Count - 1)
                         .Size = New Size(iSirkaButtonu, iVyskaButtonu)
@@ -146,14 +144,12 @@ Public Class LabelsSelection
     ''' Returns True if any label on any page has content, and False when the list is empty.
     ''' </summary>
     Function PripravenKTisku() As Boolean
-        Dim iPripraveno As Boolean = False
         For Each prvek In oListOfTisknutyPrvek
             If prvek IsNot Nothing Then
-                iPripraveno = True
-                Return iPripraveno
+                Return True
             End If
         Next
-        Return iPripraveno
+        Return False
     End Function
 
     ''' <summary>

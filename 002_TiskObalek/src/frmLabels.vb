@@ -25,7 +25,7 @@ Public Class frmLabels
         AddHandler report.PrintPage, New System.Drawing.Printing.PrintPageEventHandler(AddressOf report_PrintPage)
         AddHandler report.BeginPrint, New System.Drawing.Printing.PrintEventHandler(AddressOf report_BeginPrint)
 
-        Dim PagesLableddEng As New C_PageLabelsEng
+        Dim oPageLabelsEng As New C_PageLabelsEng
 
         ' Lengths are always kept as hundredths of an inch (Value_Inch_x_100). Only the unit and
         ' decimal places shown to the user change here.
@@ -49,7 +49,7 @@ Public Class frmLabels
 
         ' This list replaces the designer's binding source as the combo's data source. Templates
         ' are added to and removed from this same object later.
-        oSeznamSablon = PagesLableddEng.GetPagesLabelsAll : cbTemplates.DataSource = oSeznamSablon
+        oSeznamSablon = oPageLabelsEng.GetPagesLabelsAll : cbTemplates.DataSource = oSeznamSablon
 
         o_setting.Load(Application.StartupPath & "/labelsCFG.xml")
 
@@ -198,8 +198,8 @@ Public Class frmLabels
 
             objPreview.WindowState = FormWindowState.Maximized
 
-            ' Cast the control to form. You may need to add reference to system.drawing first.
-            Dim MyPrintFrm As System.Windows.Forms.Form = CType(objPreview.FindForm, Form)
+            ' The preview dialog is itself a Form, so FindForm returns the dialog.
+            Dim MyPrintFrm As System.Windows.Forms.Form = objPreview.FindForm
             ' allow to change things like form text
             MyPrintFrm.Text = My.Resources.texty.print_labels_preview_befor_printing
             MyPrintFrm.Icon = Me.Icon
@@ -305,7 +305,7 @@ Public Class frmLabels
     ''' values into labelsCFG.xml next to the executable.
     ''' </summary>
     Private Sub SaveSettings()
-        Dim tmpSablona As New C_PageLabels
+        Dim tmpSablona As C_PageLabels
         tmpSablona = cbTemplates.SelectedItem
         FormToTemlate(tmpSablona)
         oSeznamSablon.Update()
@@ -530,7 +530,6 @@ Public Class frmLabels
     End Sub
 
     Private Sub btnImageToLabels_Click(sender As System.Object, e As System.EventArgs) Handles btnImageToLabels.Click
-        Dim PicBoxImage As PictureBox = Me.PicBoxImage
         If PicBoxImage.Image Is Nothing Then Return
 
         Dim Label As New C_ImageLabel

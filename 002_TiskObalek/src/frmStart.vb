@@ -1,6 +1,4 @@
-Imports System.Windows.Forms.TextBox
 Imports MimeTra
-Imports Order
 
 Public Class frmStart
 
