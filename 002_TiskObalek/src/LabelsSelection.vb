@@ -159,7 +159,7 @@ Public Class LabelsSelection
     Public Function PrvekKTisku(ByRef radek As Integer, ByRef sloupec As Integer, ByVal page As Integer) As Object
         Return oListOfTisknutyPrvek((radek - 1) * _StrankaEtiket.ColumnsCount + sloupec - 1 + (page - 1) * StrankaEtiket.Labels_Count)
     End Function
-    Private Sub btnTestNumButtons_DragDrop(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles MyBase.DragDrop
+    Private Sub btnTestNumButtons_DragDrop(sender As Object, e As System.Windows.Forms.DragEventArgs)
         ' This assumes TabIndex equals the button's position in oListOfButtons, as set when
         ' PrizpusobPoleTlacitek adds the buttons in list order.
         Dim index As Integer = (ZvolenaStranka - 1) * StrankaEtiket.Labels_Count + sender.TabIndex
@@ -197,7 +197,7 @@ Public Class LabelsSelection
 
     End Sub
 
-    Private Sub btnTestNumButtons_DragEnter(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles MyBase.DragDrop
+    Private Sub btnTestNumButtons_DragEnter(sender As Object, e As System.Windows.Forms.DragEventArgs)
         If e.Data.GetDataPresent(GetType(C_Address)) Then
             e.Effect = DragDropEffects.Copy
         Else
