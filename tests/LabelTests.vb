@@ -137,6 +137,28 @@ Public Class LabelTests
     End Sub
 
     <Fact>
+    Public Sub DroppingAnAddressThenAPictureOnALabelShowsEachInThatLabel()
+        StartProgram("en-US")
+        File.Delete(templatesFile)
+        File.Delete(settingsFile)
+        Using owner As New Form, form As New frmLabels
+            form.Show(owner)
+            Dim label2 As Button = form.LabelsSelection1.gbSelection.Controls.OfType(Of Button)()(1)
+            Dim drop = Sub(item As Object) GetType(Control).GetMethod("OnDragDrop", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(label2, {New DragEventArgs(New DataObject(item), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)})
+            drop(New C_Address With {.NAME = "Ann", .SURNAME = "Drop"})
+            Assert.Equal("Drop Ann", label2.Text)
+            Assert.Null(label2.Image)
+
+            Dim picture As New C_ImageLabel
+            picture.VlozObrazek(New Bitmap(40, 20), 80, 100)
+            drop(picture)
+            Assert.Equal("2", label2.Text)
+            Assert.NotNull(label2.Image)
+            Assert.Same(picture, form.LabelsSelection1.PrvekKTisku(1, 2, 1))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub LabelsFormTakesAStrayClickANonPictureAndAFailedSave()
         Dim folder As String = StartProgram("en-US")
         File.Delete(templatesFile)

@@ -166,34 +166,14 @@ Public Class LabelsSelection
         If e.Data.GetDataPresent(GetType(C_Address)) Then
             'pritnu adresu
             oListOfTisknutyPrvek(index) = DirectCast(e.Data.GetData(GetType(C_Address)), C_Address)
-            oListOfButtons(sender.TabIndex).Text = NazevAdresy(oListOfTisknutyPrvek(index))
-
-            oListOfButtons(sender.TabIndex).Image = Nothing
         End If
 
         ' This check runs independently of the address check, so if both formats are present, the
         ' image is the one stored.
         If e.Data.GetDataPresent(GetType(C_ImageLabel)) Then
             oListOfTisknutyPrvek(index) = DirectCast(e.Data.GetData(GetType(C_ImageLabel)), C_ImageLabel)
-            Dim oTiskObrazek As C_ImageLabel = CType(e.Data.GetData(GetType(C_ImageLabel)), C_ImageLabel)
-            Dim newImage As Bitmap = DirectCast(oTiskObrazek.Obrazek, Bitmap).Clone
-
-            Dim oMereni As Single
-            If newImage.Width / oListOfButtons(sender.TabIndex).Width < newImage.Height / oListOfButtons(sender.TabIndex).Height Then
-                oMereni = newImage.Height / oListOfButtons(sender.TabIndex).Height
-            Else
-                oMereni = newImage.Width / oListOfButtons(sender.TabIndex).Width
-            End If
-            Dim newImage2 = New Bitmap(CInt(newImage.Width / oMereni), CInt(newImage.Height / oMereni))
-            Dim newGraphic As Graphics = Graphics.FromImage(newImage2)
-            newGraphic.DrawImage(newImage, 0, 0, CSng((newImage2.Width + 1) * oTiskObrazek.PodilVyskaObrazkuKuEtikete), CSng((newImage2.Height + 1) * oTiskObrazek.PodilVyskaObrazkuKuEtikete))
-            newGraphic.Dispose()
-            newImage.Dispose()
-
-            If oListOfButtons(sender.TabIndex).Image IsNot Nothing Then oListOfButtons(sender.TabIndex).Image.Dispose()
-            oListOfButtons(sender.TabIndex).Image = newImage2
-            oListOfButtons(sender.TabIndex).Text = (index + 1).ToString
         End If
+        ZobrazTisknutyPrvek(oListOfTisknutyPrvek(index), index, oListOfButtons(sender.TabIndex))
 
     End Sub
 
